@@ -1,0 +1,75 @@
+Imports System.IO
+
+Namespace CodeLib.IO
+
+    Friend NotInheritable Class FileInformation
+
+        Private Sub New()
+
+            ' This class shouldn't be created
+
+        End Sub
+
+#Region " Methods "
+
+#Region " GetExtension() "
+
+        Friend Shared Function GetExtension(ByVal fileName As String) As String
+
+            ' The result keeps the dot, e.g. "C:\data\a.txt" gives ".txt". A name with no dot
+            ' throws ArgumentOutOfRangeException.
+            Return fileName.Substring(fileName.LastIndexOf("."))
+
+        End Function
+
+#End Region
+
+#Region " GetDirectory() "
+
+        Friend Shared Function GetDirectory(ByVal fileName As String) As String
+
+            ' Returns the path without its trailing backslash, e.g. "C:\data\a.txt" gives
+            ' "C:\data". A name with no backslash throws.
+            Return fileName.Substring(0, fileName.LastIndexOf("\"))
+
+        End Function
+
+#End Region
+
+#Region " GetFileTitle() "
+
+        Friend Shared Function GetFileTitle(ByVal fileName As String) As String
+
+            Dim start As Integer = fileName.LastIndexOf("\") + 1
+            Dim length As Integer = fileName.LastIndexOf(".")
+
+            ' Here length holds the last dot's index, so only the final extension goes:
+            ' "C:\data\a.b.txt" has start 8 and dot 11, giving "a.b".
+            Return fileName.Substring(start, length - start)
+
+        End Function
+
+        Friend Shared Function GetFileTitle(ByVal fileInfo As FileInfo) As String
+
+            ' Extension is empty when the name has no dot, so the whole Name comes back.
+            Return fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
+
+        End Function
+
+#End Region
+
+#Region " GetFileFullTitle() "
+
+        Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
+
+            Return fileName.Substring(fileName.LastIndexOf("\") + 1)
+
+        End Function
+
+#End Region
+
+#End Region
+
+    End Class
+
+End Namespace

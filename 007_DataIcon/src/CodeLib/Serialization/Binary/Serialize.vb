@@ -1,0 +1,24 @@
+Imports System.IO
+
+Imports System.Runtime.Serialization
+
+Imports System.Runtime.Serialization.Formatters.Binary
+
+Namespace CodeLib.Serialization.Binary
+NotInheritable Class Serialize
+    Private Sub New()
+    End Sub
+
+    Friend Shared Sub ToFile(ByVal fileName As String, ByVal obj As Object)
+        Dim fs As FileStream = New FileStream(fileName, FileMode.Create)
+        'Create a new StreamingContext and BinaryFormatter
+        Dim sc As StreamingContext = New StreamingContext(StreamingContextStates.All)
+        Dim bf As BinaryFormatter = New BinaryFormatter(Nothing, sc)
+
+        bf.Serialize(fs, obj)
+        fs.Flush()
+        fs.Close()
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,81 @@
+using System;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Drawing;
+using System.Windows.Forms;
+
+
+namespace Toolbars
+{
+    /// <summary>
+    /// Toolbar that finds which button lies under a point, so drag and drop code can tell the
+    /// target button.
+    /// </summary>
+    public class DragDropToolbar : System.Windows.Forms.ToolBar
+    {
+        public DragDropToolbar()
+        {
+            //This call is required by the Component Designer.
+            InitializeComponent();
+        }
+
+        //UserControl overrides dispose to clean up the component list.
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && components != null) {
+                components.Dispose();
+            }
+            base.Dispose(disposing);
+        }
+
+        //Required by the Windows Form Designer
+        private System.ComponentModel.IContainer components;
+
+        //NOTE: The following procedure is required by the Windows Form Designer
+        //It can be modified using the Windows Form Designer.  
+        //Do not modify it using the code editor.
+        [System.Diagnostics.DebuggerStepThrough()]
+        private void InitializeComponent()
+        {
+            components = new System.ComponentModel.Container();
+        }
+
+        #region IndexAtPoint
+
+        //Determines the toolbar button where point x,y exists
+        public int IndexAtPoint(System.Drawing.Point point)
+        {
+            // Counts the buttons already passed, so it equals the button's index in Buttons when a
+            // hit is found.
+            int ButtonID = 0;
+            foreach (ToolBarButton Button in Buttons) {
+                Rectangle rect = Button.Rectangle;
+                // The point must be in the same coordinates as Button.Rectangle. The first button
+                // containing it wins.
+                if (rect.Contains(point)) {
+                    return ButtonID;
+                } else {
+                    ButtonID += 1;
+                }
+            }
+            // Returns -1 when no button contains the point, which includes an empty toolbar.
+            return -1;
+        }
+
+        #endregion //IndexAtPoint
+
+        #region IndexAtPoint
+
+        //Determines the toolbar button where int x and y exists
+        public int IndexAtPoint(int x, int y)
+        {
+            // Wraps the coordinates so both overloads share one lookup. For example, (10, 5) tests
+            // Point(10, 5).
+            System.Drawing.Point point = new System.Drawing.Point(x, y);
+            return IndexAtPoint(point);
+        }
+
+        #endregion //IndexAtPoint
+
+    }
+}

@@ -1,0 +1,50 @@
+Option Explicit On 
+Option Strict On
+
+Imports System
+Imports System.IO
+
+Namespace CodeLib.IO
+
+''' <summary>
+''' Splits only on the last backslash and the last dot. Forward slashes are not treated as
+''' separators.
+''' </summary>
+Friend NotInheritable Class FileInformation
+    Private Sub New()
+    End Sub
+
+    Friend Shared Function GetExtension(ByVal fileName As String) As String
+        ' The result keeps the dot: "C:\a\b.jpg" gives ".jpg". A path with no dot throws
+        ' ArgumentOutOfRangeException.
+        Return fileName.Substring(fileName.LastIndexOf("."))
+    End Function
+
+    Friend Shared Function GetDirectory(ByVal fileName As String) As String
+        ' There is no trailing backslash: "C:\a\b.jpg" gives "C:\a". A path with no backslash
+        ' throws.
+        Return fileName.Substring(0, fileName.LastIndexOf("\"))
+    End Function
+
+    Friend Shared Function GetFileTitle(ByVal fileName As String) As String
+        Dim pathDirectoryDelimiterIndex As Integer = fileName.LastIndexOf("\") + 1 ' one char after the last \ in the path
+        Dim fileTitleDelimiterIndex As Integer = fileName.LastIndexOf(".")
+        ' For "C:\a\b.jpg" the start is 5 and the dot is at 6, giving "b".
+        Return fileName.Substring(pathDirectoryDelimiterIndex, fileTitleDelimiterIndex - pathDirectoryDelimiterIndex)
+    End Function
+
+    Friend Shared Function GetFileTitle(ByVal fileInfo As System.IO.FileInfo) As String
+        Dim fileTitle As String
+        ' Extension includes the dot, so "b.jpg" minus ".jpg" leaves "b".
+        fileTitle = fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
+        Return fileTitle
+    End Function
+
+    Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
+        Dim pathDirectoryDelimiterIndex As Integer = fileName.LastIndexOf("\") + 1 ' one char after the last \ in the path
+        Return fileName.Substring(pathDirectoryDelimiterIndex)
+    End Function
+
+End Class
+
+End Namespace

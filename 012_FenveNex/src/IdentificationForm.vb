@@ -1,0 +1,4 @@
+Partial Public Class IdentificationForm
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,43 @@
+#Region " Option Statements "
+
+Option Strict On
+Option Explicit On
+
+#End Region
+
+#Region " Imports "
+
+Imports System.Reflection
+
+#End Region
+
+#Region " Class: SplashScreen "
+
+Public Class SplashScreen
+    Inherits System.Windows.Forms.Form
+
+#Region " Constructor & Destructor "
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        Dim myAssembly As Assembly
+        myAssembly = Reflection.Assembly.GetAssembly(Me.GetType)
+
+        ' The assembly must carry an AssemblyCopyrightAttribute; with none, the array is empty
+        ' and indexing (0) throws.
+        Dim myCopyrightAttribute As AssemblyCopyrightAttribute = CType(myAssembly.GetCustomAttributes(GetType(AssemblyCopyrightAttribute), False)(0), AssemblyCopyrightAttribute)
+
+        Me.lblVersion.Text = "Version " & Application.ProductVersion.Substring(0, 3)
+        Me.lblCopyright.Text = myCopyrightAttribute.Copyright
+
+    End Sub
+
+#End Region
+
+End Class
+
+#End Region

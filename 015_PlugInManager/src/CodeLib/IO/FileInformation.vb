@@ -1,0 +1,44 @@
+Namespace CodeLib.IO
+    Friend NotInheritable Class FileInformation
+        Private Sub New()
+        End Sub
+
+        Friend Shared Function GetExtension(ByVal fileName As String) As String
+            ' The result includes the dot. A name without a dot throws.
+            Return fileName.Substring(fileName.LastIndexOf("."))
+        End Function
+
+        Friend Shared Function GetDirectory(ByVal fileName As String) As String
+            ' Only a backslash counts as a separator. The result has no trailing backslash, and a
+            ' name without one throws.
+            Return fileName.Substring(0, fileName.LastIndexOf("\"))
+        End Function
+
+        Friend Shared Function GetFileTitle(ByVal fileName As String) As String
+            Dim length As Integer
+            If fileName.LastIndexOf("\") <> -1 Then
+                ' "C:\a\b.c.txt" gives "b.c": only the last extension is removed. The name must
+                ' contain a dot after the last backslash.
+                Dim indexBeginFileTitle = fileName.LastIndexOf("\") + 1
+                Dim indexEndFileTitle = fileName.LastIndexOf(".")
+                length = indexEndFileTitle - indexBeginFileTitle
+                Return fileName.Substring(indexBeginFileTitle, length)
+            Else
+                length = fileName.LastIndexOf(".")
+                Return fileName.Substring(0, length)
+            End If
+        End Function
+
+        Friend Shared Function GetFileTitle(ByVal fileInfo As System.IO.FileInfo) As String
+            Dim fileTitle As String = fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
+            Return fileTitle
+        End Function
+
+        Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
+            ' With no backslash, -1 + 1 = 0, so the whole name is returned.
+            Dim indexBeginFileFullTitle = fileName.LastIndexOf("\") + 1
+            Return fileName.Substring(indexBeginFileFullTitle)
+        End Function
+
+    End Class
+End Namespace
