@@ -1,5 +1,5 @@
 Imports BinarySerialization
-Imports BinarySerialization.IOpenFormatFilePersist
+Imports FileStates = BinarySerialization.IOpenFormatFilePersist.FileStates
 
 Public Class MainForm
     Inherits System.Windows.Forms.Form
@@ -459,7 +459,7 @@ Public Class MainForm
 
         If Not PlugIns.SelectedMain Is Nothing Then
             'If file is New or Open
-            If PlugIns.SelectedMain.FileState = FileStates.[New] Or _
+            If PlugIns.SelectedMain.FileState = FileStates.NewFile Or _
              PlugIns.SelectedMain.FileState = FileStates.Open Then
                 'Ask to save changes
                 If CheckCloseFile() Then
@@ -1108,7 +1108,7 @@ Public Class MainForm
         If Not PlugIns.SelectedMain Is Nothing Then
             fileState = PlugIns.SelectedMain.FileState
         Else
-            fileState = FileStates.None
+            fileState = FileStates.NoFile
         End If
 
         'Change state
@@ -1128,7 +1128,7 @@ Public Class MainForm
         Select Case fileState
             ' A new file also clears the form, so no windows or entries from an earlier file
             ' remain.
-            Case FileStates.None, FileStates.[New]
+            Case FileStates.NoFile, FileStates.NewFile
                 ClearForm()
         End Select
 
@@ -1140,7 +1140,7 @@ Public Class MainForm
         '
 
         Select Case fileState
-            Case FileStates.[New], FileStates.Open
+            Case FileStates.NewFile, FileStates.Open
                 'Enable main menu items
                 mmiClose.Enabled = True
                 mmiSave.Enabled = True
@@ -1148,7 +1148,7 @@ Public Class MainForm
                 mmiAddDiagram.Enabled = True
                 mmiAddImage.Enabled = True
                 mmiAddReport.Enabled = True
-            Case FileStates.None
+            Case FileStates.NoFile
                 'Disable all main menu items
                 mmiClose.Enabled = False
                 mmiSave.Enabled = False
@@ -1166,9 +1166,9 @@ Public Class MainForm
         '
 
         Select Case fileState
-            Case FileStates.None
+            Case FileStates.NoFile
                 stpFileState.Text = "No File"
-            Case FileStates.[New]
+            Case FileStates.NewFile
                 stpFileState.Text = "New"
             Case FileStates.Open
                 stpFileState.Text = "Open"
@@ -1182,13 +1182,13 @@ Public Class MainForm
         '
 
         Select Case fileState
-            Case FileStates.None
+            Case FileStates.NoFile
                 'disable toolbar buttons
                 tbbSave.Enabled = False
                 tbbNewDiagram.Enabled = False
                 tbbNewImage.Enabled = False
                 tbbNewReport.Enabled = False
-            Case FileStates.[New], FileStates.Open
+            Case FileStates.NewFile, FileStates.Open
                 'enable toolbar buttons
                 tbbSave.Enabled = True
                 tbbNewDiagram.Enabled = True
@@ -1204,7 +1204,7 @@ Public Class MainForm
         '
 
         Select Case fileState
-            Case FileStates.[New], FileStates.Open
+            Case FileStates.NewFile, FileStates.Open
                 'enable toolboxes
                 panFileToolBox.Enabled = True
             ' Any state other than New or Open disables the toolbox.

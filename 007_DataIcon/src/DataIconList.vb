@@ -112,6 +112,9 @@ Partial Public Class DataIconList
     Private Function ICloneable_Clone() As Object Implements ICloneable.Clone
         ICloneable_Clone = Clone()
     End Function
+    Protected Overridable Function CloneForInterface() As Object
+        Return Clone()
+    End Function
 
     Public Sub NewFile() Implements Binary.IClosedFormatFilePersist.NewFile
         Clear()

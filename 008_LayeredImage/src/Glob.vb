@@ -52,6 +52,11 @@ Partial Public Class Glob
 		Me.mSize = size
 	End Sub
 
+	'Creates a glob out of an image, a location, a width and a height.
+	Public Sub New(ByVal graphic As System.Drawing.Image, ByVal location As System.Drawing.Point, ByVal width As Integer, ByVal height As Integer)
+		Me.New(graphic, location, New System.Drawing.Size(width, height))
+	End Sub
+
 	'Creates a glob out of an image, with the upper-left corner at point1 and the lower-right at point2.
 	Public Sub New(ByVal graphic As System.Drawing.Image, ByVal point1 As System.Drawing.Point, ByVal point2 As System.Drawing.Point)
 		Me.New()

@@ -38,7 +38,7 @@ Public Class Layer
 	Public Event FieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 	
 	'Event that is raised when a glob is added to the Globs collection.
-	Public Event GlobAdded(ByVal sender As Object, ByVal e As LayeredImage.GlobListItemEventArgs)
+	Public Event GlobAdded(ByVal sender As Object, ByVal e As GlobListItemEventArgs)
 	
 	'Event that is raised when the GlobSelectable property is changed.
 	Public Event GlobSelectableChanged(ByVal sender As Object, ByVal e As GlobListItemEventArgs)
@@ -225,7 +225,7 @@ Public Class Layer
 	End Sub
 
 	'Creates a layer with all the common elements initialized.
-	Private Sub New(ByVal name As String, ByVal category As String, ByVal icon As System.Drawing.Icon, ByVal fields As LayeredImage.CodeLib.Strings.CaseInsensitiveStringDictionary, ByVal globs As GlobList)
+	Private Sub New(ByVal name As String, ByVal category As String, ByVal icon As System.Drawing.Icon, ByVal fields As CodeLib.Strings.CaseInsensitiveStringDictionary, ByVal globs As GlobList)
 		' The chained constructors first create empty collections. Replacing the WithEvents fields
 		' moves the Handles wiring to the copies, so the clone reports its own changes and never
 		' the source's.

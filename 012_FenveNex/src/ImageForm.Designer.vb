@@ -247,7 +247,7 @@ Partial Class ImageForm
         Me.picImage.Name = "picImage"
         Me.picImage.PictureBackColor = System.Drawing.SystemColors.Control
         Me.picImage.Size = New System.Drawing.Size(624, 481)
-        Me.picImage.SizeMode = PictureBoxes.AspectPictureBox.AspectPictureBoxSizeMode.Zoom
+        Me.picImage.SizeMode = PictureBoxes.AspectPictureBox.AspectPictureBoxSizeMode.PreserveAspect
         Me.picImage.TabIndex = 41
         Me.picImage.TabStop = False
         '

@@ -183,7 +183,7 @@ Public Class ImageForm
     ''' </summary>
     Private Sub mmiZoomIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiZoomIn.Click
         'Change Picture Box To normal
-        picImage.SizeMode = AspectPictureBox.AspectPictureBoxSizeMode.Normal
+        picImage.SizeMode = AspectPictureBox.AspectPictureBoxSizeMode.Full
         If mImageState = ImageFormImageState.ZoomIn Then
             SetImageState(ImageFormImageState.ZoomOut)
         End If
@@ -195,7 +195,7 @@ Public Class ImageForm
     ''' </summary>
     Private Sub mmiZoomOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiZoomOut.Click
         'Change Picture Box To Zoom
-        picImage.SizeMode = AspectPictureBox.AspectPictureBoxSizeMode.Zoom
+        picImage.SizeMode = AspectPictureBox.AspectPictureBoxSizeMode.PreserveAspect
         If mImageState = ImageFormImageState.ZoomOut Then
             SetImageState(ImageFormImageState.ZoomIn)
         End If
@@ -288,12 +288,12 @@ Public Class ImageForm
     Private Sub ChangeStateSizeMode()
         If picImage.Zoomable Then
             Select Case picImage.SizeMode
-                Case AspectPictureBox.AspectPictureBoxSizeMode.Normal
+                Case AspectPictureBox.AspectPictureBoxSizeMode.Full
                     Me.mmiZoomIn.Enabled = False
                     Me.mmiZoomOut.Enabled = True
                     Me.tbbZoomIn.Enabled = False
                     Me.tbbZoomOut.Enabled = True
-                Case AspectPictureBox.AspectPictureBoxSizeMode.Zoom
+                Case AspectPictureBox.AspectPictureBoxSizeMode.PreserveAspect
                     Me.mmiZoomIn.Enabled = True
                     Me.mmiZoomOut.Enabled = False
                     Me.tbbZoomIn.Enabled = True

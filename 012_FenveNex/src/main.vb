@@ -24,7 +24,7 @@ Public Class Main
 	Public Event ReportNameChanged(ByVal sender As Object, ByVal e As MediaBases.MediaListItemEventArgs) Implements DataFileInterfaces.IDataFilePlugIn.ReportNameChanged
 	Public Event ReportInPresentationChanged(ByVal sender As Object, ByVal e As MediaBases.MediaListItemEventArgs) Implements DataFileInterfaces.IDataFilePlugIn.ReportInPresentationChanged
 
-	Public Event FileIDChanged(ByVal sender As Object, ByVal e As BinarySerialization.FileIDChangedEventArgs) Implements DataFileInterfaces.IDataFilePlugIn.FileIDChanged
+	Public Event FileIDChanged(ByVal sender As Object, ByVal e As EventArgs) Implements DataFileInterfaces.IDataFilePlugIn.FileIDChanged
 	Public Event FileStateChanged(ByVal sender As Object, ByVal e As BinarySerialization.FileStateChangedEventArgs) Implements BinarySerialization.IOpenFormatFilePersist.FileStateChanged
 
 	Public Event DiagramAdded(ByVal sender As Object, ByVal e As MediaBases.MediaListItemEventArgs) Implements DataFileInterfaces.IDataFilePlugIn.DiagramAdded
@@ -87,7 +87,7 @@ Public Class Main
 #Region " FileID "
 
 	Private mFileID As String
-	Property FileID() As String Implements BinarySerialization.IOpenFormatFilePersist.FileID
+	Property FileID() As String Implements DataFileInterfaces.IDataFilePlugIn.FileID
 		Get
 			Return mFileID
 		End Get
@@ -303,7 +303,7 @@ Public Class Main
 		Return mPersist.CloseFile()
 	End Function
 
-	Public Sub Dispose() Implements DataFileInterfaces.IDataFilePlugIn.Dispose, BinarySerialization.IOpenFormatFilePersist.Dispose
+	Public Sub Dispose() Implements BinarySerialization.IOpenFormatFilePersist.Dispose
 		' Once Dispose has run, the finalizer does not run for this instance.
 		GC.SuppressFinalize(Me)
 	End Sub

@@ -191,8 +191,8 @@ Public Class PlugInList
             Else
                 Throw New IndexOutOfRangeException("PlugIn index out of range.")
             End If
-            ' Reports a change from Closed to the new plug-in's initial file state.
-            fileStateChangedEventArgs = New FileStateChangedEventArgs(IOpenFormatFilePersist.FileStates.Closed, CType(SelectedMain, IOpenFormatFilePersist).FileState)
+            ' Reports a change from NoFile to the new plug-in's initial file state.
+            fileStateChangedEventArgs = New FileStateChangedEventArgs(IOpenFormatFilePersist.FileStates.NoFile, CType(SelectedMain, IOpenFormatFilePersist).FileState)
             RaiseEvent ActivePlugInChanged(Me, New EventArgs)
             RaiseEvent FileStateChanged(Me, fileStateChangedEventArgs)
             ' The splash screen stays visible until both events have been handled. In the -1
