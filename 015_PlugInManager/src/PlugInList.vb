@@ -56,7 +56,7 @@ Public Class PlugInList
 #End Region
 
     Public Sub New()
-        ' Loading fails if the assembly path has no backslash, because GetDirectory throws.
+        ' Loading fails if the assembly path has no separator, because GetDirectory throws.
         Dim applicationDirectory As String = FileInformation.GetDirectory(System.Reflection.Assembly.GetAssembly(Me.GetType()).Location)
         InitPlugInList(applicationDirectory)
         InitPlugInInfo()

@@ -28,9 +28,9 @@ Namespace CodeLib.IO
 
         Friend Shared Function GetDirectory(ByVal fileName As String) As String
 
-            ' Returns the path without its trailing backslash, e.g. "C:\data\a.txt" gives
-            ' "C:\data". A name with no backslash throws.
-            Return fileName.Substring(0, fileName.LastIndexOf("\"))
+            ' A backslash or the platform's separator splits. Returns the path without its trailing
+            ' separator, e.g. "C:\data\a.txt" gives "C:\data". A name with no separator throws.
+            Return fileName.Substring(0, fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}))
 
         End Function
 
@@ -40,7 +40,7 @@ Namespace CodeLib.IO
 
         Friend Shared Function GetFileTitle(ByVal fileName As String) As String
 
-            Dim start As Integer = fileName.LastIndexOf("\") + 1
+            Dim start As Integer = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1
             Dim length As Integer = fileName.LastIndexOf(".")
 
             ' Here length holds the last dot's index, so only the final extension goes:
@@ -62,7 +62,7 @@ Namespace CodeLib.IO
 
         Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
 
-            Return fileName.Substring(fileName.LastIndexOf("\") + 1)
+            Return fileName.Substring(fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1)
 
         End Function
 

@@ -7,8 +7,7 @@ Imports System.IO
 Namespace CodeLib.IO
 
 ''' <summary>
-''' Splits only on the last backslash and the last dot. Forward slashes are not treated as
-''' separators.
+''' Splits on the last backslash or platform separator ("/" under Mono), and the last dot.
 ''' </summary>
 Friend NotInheritable Class FileInformation
     Private Sub New()
@@ -21,13 +20,13 @@ Friend NotInheritable Class FileInformation
     End Function
 
     Friend Shared Function GetDirectory(ByVal fileName As String) As String
-        ' There is no trailing backslash: "C:\a\b.jpg" gives "C:\a". A path with no backslash
+        ' There is no trailing separator: "C:\a\b.jpg" gives "C:\a". A path with no separator
         ' throws.
-        Return fileName.Substring(0, fileName.LastIndexOf("\"))
+        Return fileName.Substring(0, fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}))
     End Function
 
     Friend Shared Function GetFileTitle(ByVal fileName As String) As String
-        Dim pathDirectoryDelimiterIndex As Integer = fileName.LastIndexOf("\") + 1 ' one char after the last \ in the path
+        Dim pathDirectoryDelimiterIndex As Integer = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1 ' one char after the last separator in the path
         Dim fileTitleDelimiterIndex As Integer = fileName.LastIndexOf(".")
         ' For "C:\a\b.jpg" the start is 5 and the dot is at 6, giving "b".
         Return fileName.Substring(pathDirectoryDelimiterIndex, fileTitleDelimiterIndex - pathDirectoryDelimiterIndex)
@@ -41,7 +40,7 @@ Friend NotInheritable Class FileInformation
     End Function
 
     Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
-        Dim pathDirectoryDelimiterIndex As Integer = fileName.LastIndexOf("\") + 1 ' one char after the last \ in the path
+        Dim pathDirectoryDelimiterIndex As Integer = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1 ' one char after the last separator in the path
         Return fileName.Substring(pathDirectoryDelimiterIndex)
     End Function
 

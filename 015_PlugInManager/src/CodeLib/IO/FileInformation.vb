@@ -9,17 +9,17 @@ Namespace CodeLib.IO
         End Function
 
         Friend Shared Function GetDirectory(ByVal fileName As String) As String
-            ' Only a backslash counts as a separator. The result has no trailing backslash, and a
-            ' name without one throws.
-            Return fileName.Substring(0, fileName.LastIndexOf("\"))
+            ' A backslash or the platform's separator splits. The result has no trailing separator,
+            ' and a name without one throws.
+            Return fileName.Substring(0, fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}))
         End Function
 
         Friend Shared Function GetFileTitle(ByVal fileName As String) As String
             Dim length As Integer
-            If fileName.LastIndexOf("\") <> -1 Then
+            If fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) <> -1 Then
                 ' "C:\a\b.c.txt" gives "b.c": only the last extension is removed. The name must
-                ' contain a dot after the last backslash.
-                Dim indexBeginFileTitle = fileName.LastIndexOf("\") + 1
+                ' contain a dot after the last separator.
+                Dim indexBeginFileTitle = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1
                 Dim indexEndFileTitle = fileName.LastIndexOf(".")
                 length = indexEndFileTitle - indexBeginFileTitle
                 Return fileName.Substring(indexBeginFileTitle, length)
@@ -35,8 +35,8 @@ Namespace CodeLib.IO
         End Function
 
         Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
-            ' With no backslash, -1 + 1 = 0, so the whole name is returned.
-            Dim indexBeginFileFullTitle = fileName.LastIndexOf("\") + 1
+            ' With no separator, -1 + 1 = 0, so the whole name is returned.
+            Dim indexBeginFileFullTitle = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1
             Return fileName.Substring(indexBeginFileFullTitle)
         End Function
 
