@@ -80,8 +80,8 @@ Partial Public Class Glob
 			highX = point2.X
 			lowX = point1.X
 		End If
-		Me.mLocation = New System.Drawing.Point(lowX, highY)
-		Me.mSize = New System.Drawing.Size(highX - lowX, lowY - highY)
+		Me.mLocation = New System.Drawing.Point(lowX, lowY)
+		Me.mSize = New System.Drawing.Size(highX - lowX, highY - lowY)
 	End Sub
 
 	'Creates a glob out of an image, a location, and whether it's locked at the start.

@@ -306,6 +306,7 @@ End Class
         AddHandler lyr.IconChanged, AddressOf HandleItemIconChanged
         AddHandler lyr.FieldsChanged, AddressOf HandleItemFieldsChanged
         AddHandler lyr.GraphicsChanged, AddressOf HandleItemGraphicsChanged
+        AddHandler lyr.GlobAdded, AddressOf HandleItemSubItemAdded
         AddHandler lyr.GlobRemoved, AddressOf HandleItemSubItemRemoved
         AddHandler lyr.Dirtied, AddressOf HandleItemDirtied
 
@@ -331,6 +332,7 @@ End Class
         RemoveHandler lyr.IconChanged, AddressOf HandleItemIconChanged
         RemoveHandler lyr.FieldsChanged, AddressOf HandleItemFieldsChanged
         RemoveHandler lyr.GraphicsChanged, AddressOf HandleItemGraphicsChanged
+        RemoveHandler lyr.GlobAdded, AddressOf HandleItemSubItemAdded
         RemoveHandler lyr.GlobRemoved, AddressOf HandleItemSubItemRemoved
         RemoveHandler lyr.Dirtied, AddressOf HandleItemDirtied
 

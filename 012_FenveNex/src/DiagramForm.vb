@@ -86,7 +86,7 @@ Public Class DiagramForm
 
 	Private Sub mDFDiagram_NameChanged(ByVal sender As Object, ByVal e As EventArgs) _
 	Handles mDFDiagram.NameChanged
-		Me.Text = "Image - " & mDFDiagram.Name
+		Me.Text = "Diagram - " & mDFDiagram.Name
 	End Sub
 
 	Private Sub mDFDiagram_SelectedIndicesChanged(ByVal sender As Object, ByVal e As EventArgs) _
@@ -392,7 +392,7 @@ Public Class DiagramForm
 			DemoDialog.ShowDialog()
 			DemoDialog.Dispose()
 		Else
-			AddLayerAtPoint(mTraumaIcons(e.Button.ImageIndex), New Point(CInt(picDiagram.Width / 2), CInt(picDiagram.Height / 2)))
+			AddLayerAtPoint(mTraumaIcons(e.Button.ImageIndex), picDiagram.PointToScreen(New Point(CInt(picDiagram.Width / 2), CInt(picDiagram.Height / 2))))
 		End If
 	End Sub
 
