@@ -511,8 +511,8 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' e.Label is Nothing when the edit is cancelled or the text is left as it was, and that value
-    ''' is passed to the name as it stands.
+    ''' e.Label is Nothing when the edit is cancelled or the text is left as it was; the name then
+    ''' stays as it was.
     ''' </summary>
     Private Sub lsvDiagrams_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) _
      Handles lsvDiagrams.AfterLabelEdit
@@ -520,7 +520,7 @@ Public Class MainForm
         'Occurs when the diagram name is edited
         '
 
-        PlugIns.SelectedMain.Diagrams(e.Item).Name = e.Label
+        If Not e.Label Is Nothing Then PlugIns.SelectedMain.Diagrams(e.Item).Name = e.Label
 
     End Sub
 
@@ -575,7 +575,7 @@ Public Class MainForm
         'Occurs when the image name is edited
         '
 
-        PlugIns.SelectedMain.Images(e.Item).Name = e.Label
+        If Not e.Label Is Nothing Then PlugIns.SelectedMain.Images(e.Item).Name = e.Label
 
     End Sub
 
@@ -627,7 +627,7 @@ Public Class MainForm
         'Occurs when the report name is edited
         '
 
-        PlugIns.SelectedMain.Reports(e.Item).Name = e.Label
+        If Not e.Label Is Nothing Then PlugIns.SelectedMain.Reports(e.Item).Name = e.Label
 
     End Sub
 

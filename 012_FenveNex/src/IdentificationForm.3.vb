@@ -238,7 +238,7 @@ Partial Public Class IdentificationForm
 
     End Sub
 
-    Private Sub txtNotes_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtNotes_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtNotes.TextChanged
 
         Me.DFReport.Fields("Notes") = Me.txtNotes.Text
 

@@ -271,11 +271,11 @@ Public Class ImageForm
         End Select
     End Sub
 
-    Private Sub txtNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNotes.TextChanged
         mDFImage.Fields("Notes") = txtNotes.Text
     End Sub
 
-    Private Sub txtNotes_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtNotes_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNotes.VisibleChanged
         If txtNotes.Visible = True Then
             txtNotes.Focus()
         End If

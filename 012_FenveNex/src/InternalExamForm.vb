@@ -77,6 +77,7 @@ Public Class InternalExamForm
     ' Arguments: (none)
     ' Returns:   (nothing)
     Private Sub InitData()
+        Me.txtNotes.Text = Me.DFReport.Fields("Notes")
         ' 1) Show Notes if they contain text
 
         If Not txtNotes.Text.Equals(String.Empty) Then
@@ -277,7 +278,7 @@ Public Class InternalExamForm
 #End Region ' State Machine Functions
 
 #Region " Property Sets "
-    Private Sub txtNotes_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNotes_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNotes.TextChanged
         ' Stores the whole notes text into the report's "Notes" field on each change, replacing
         ' the previous value.
         Me.DFReport.Fields.Item("Notes") = txtNotes.Text

@@ -58,6 +58,7 @@ Public Class ToxicologyAndVitreousForm
     End Sub
 
     Private Sub InitData()
+        Me.txtNotes.Text = Me.DFReport.Fields("Notes")
         ' The Notes panel starts visible only when txtNotes already holds text. Empty text hides
         ' the panel, its splitter and the menu state together.
         If Not txtNotes.Text.Equals("") Then
@@ -159,7 +160,7 @@ Public Class ToxicologyAndVitreousForm
     End Sub
 
 
-    Private Sub txtNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtNotes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNotes.TextChanged
         ' The "Notes" key must match the report's field name.
         Me.DFReport.Fields.Item("Notes") = Me.txtNotes.Text
     End Sub
