@@ -127,7 +127,7 @@ Partial Public Class DataIconList
         Dim l As IList
         Dim obj As Object
 
-        If Not o.GetType.Equals(Me) Then
+        If Not TypeOf o Is Exception Then
             Try
                 l = CType(o, IList)
             Catch e As Exception
