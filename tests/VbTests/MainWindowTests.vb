@@ -2,7 +2,6 @@ Imports System.Reflection
 Imports DataFileInterfaces
 
 Public Class MainWindowTests
-    Private Const NeedsResx As String = "needs the FenveNex forms' .resx (start-up work); unskip after merging"
 
     ''' <summary>The plug-in side of Data > Add, Rename, Presentation, Delete and File Close.</summary>
     <Fact>
@@ -51,7 +50,7 @@ Public Class MainWindowTests
         Return CType(form.Controls.Find(name, True)(0), TextBox)
     End Function
 
-    <Fact(Skip:=NeedsResx)>
+    <Fact>
     Public Sub ReportFormsKeepTypedTextInFieldsAndShowItAgain()
         Dim main As IDataFilePlugIn = New FenveNex.Main
         Dim changes As Integer
@@ -84,7 +83,7 @@ Public Class MainWindowTests
         Next
     End Sub
 
-    <Fact(Skip:=NeedsResx & ", imgtbxic.dat and GetDirectory for ""/""")>
+    <Fact>
     Public Sub ImageFormKeepsNotesAndFollowsRenameAndDelete()
         Dim main As IDataFilePlugIn = New FenveNex.Main
         main.NewFile()
