@@ -107,6 +107,7 @@ Public Class BodyMeasurementsForm
     Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         DFReport.IsOpen = False
+        mDFReport = Nothing
 
     End Sub
 

@@ -235,6 +235,7 @@ Public Class DiagramForm
 
 	Private Sub DiagramForm_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Closed
 		Me.DFDiagram.IsOpen = False
+		Me.mDFDiagram = Nothing
 	End Sub
 
 	Private Sub mmiExport_Click(ByVal sender As Object, ByVal e As EventArgs) _

@@ -107,6 +107,7 @@ Partial Public Class IdentificationForm
 
         ' This pairs with the IsOpen = True set in the constructor.
         Me.DFReport.IsOpen = False
+        Me.mDFReport = Nothing
 
     End Sub
 

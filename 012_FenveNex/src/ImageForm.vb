@@ -124,6 +124,7 @@ Public Class ImageForm
 
     Private Sub ImageForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Me.DFImage.IsOpen = False
+        Me.mDFImage = Nothing
     End Sub
 
     Private Sub mmiExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiExport.Click

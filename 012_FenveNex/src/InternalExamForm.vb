@@ -121,6 +121,7 @@ Public Class InternalExamForm
     Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Set IsOpen.
         Me.DFReport.IsOpen = False
+        Me.mDFReport = Nothing
     End Sub
 
 #Region " MenuItems "

@@ -83,6 +83,7 @@ Public Class ToxicologyAndVitreousForm
 
     Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Me.DFReport.IsOpen = False
+        Me.mDFReport = Nothing
     End Sub
 
 

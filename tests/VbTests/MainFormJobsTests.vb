@@ -44,4 +44,23 @@ Public Class MainFormJobsTests
             Assert.Empty(main.MdiChildren)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ClosedReportWindowDoesNotFollowARename()
+        Using main As New DataFile.MainForm
+            main.Show()
+            Dim reports = main.PlugIns.SelectedMain.Reports
+            PickSeed(main.AddReportDialog, 1)
+            CallPrivate(main, "OpenReport", reports(0))
+            main.MdiChildren.Single().Close()
+            Assert.Empty(main.MdiChildren)
+
+            CallPrivate(main, "lsvReports_AfterLabelEdit", main.lsvReports, New LabelEditEventArgs(0, "Measures"))
+            Assert.Equal("Measures", reports(0).Name)
+            Assert.True(main.Visible)
+
+            CallPrivate(main, "OpenReport", reports(0))
+            Assert.Equal("Report - Measures", main.MdiChildren.Single().Text)
+        End Using
+    End Sub
 End Class
