@@ -16,7 +16,7 @@ Public Class BodyMeasurementsForm
     End Sub
 
     Private Sub mDFReport_Deleting(ByVal sender As Object, ByVal e As System.EventArgs) Handles mDFReport.Deleting
-        ' Closing this window also runs the Closing handler, so a deleted record is marked not
+        ' Closing this window also runs the Closed handler, so a deleted record is marked not
         ' open.
         Close()
 
@@ -33,7 +33,7 @@ Public Class BodyMeasurementsForm
         ' on it being set first.
         mDFReport = report
 
-        ' This is paired with the Closing handler, which sets IsOpen back to False.
+        ' This is paired with the Closed handler, which sets IsOpen back to False.
         DFReport.IsOpen = True
 
         Me.Text = "Report - " & DFReport.Name
@@ -104,7 +104,7 @@ Public Class BodyMeasurementsForm
 
     End Sub
 
-    Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         DFReport.IsOpen = False
         mDFReport = Nothing

@@ -26,7 +26,7 @@ Partial Public Class IdentificationForm
     End Sub
 
     ''' <summary>
-    ''' Deleting the report closes this form, which runs Closing and clears IsOpen.
+    ''' Deleting the report closes this form, which runs Closed and clears IsOpen.
     ''' </summary>
     Private Sub mDFReport_Deleting(ByVal sender As Object, ByVal e As EventArgs) Handles mDFReport.Deleting
         Me.Close()
@@ -41,7 +41,7 @@ Partial Public Class IdentificationForm
 
         'Hand It
         Me.mDFReport = report
-        ' The report is marked open for as long as this form lives; the Closing handler clears
+        ' The report is marked open for as long as this form lives; the Closed handler clears
         ' the flag again.
         Me.DFReport.IsOpen = True
 
@@ -103,7 +103,7 @@ Partial Public Class IdentificationForm
 
 #Region "Event Handlers"
 
-    Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         ' This pairs with the IsOpen = True set in the constructor.
         Me.DFReport.IsOpen = False

@@ -25,7 +25,7 @@ Public Class InternalExamForm
         ' This assignment must come before any use of Me.DFReport, since the property returns this
         ' field and would be Nothing until then.
         mDFReport = report
-        ' Stays True until the form's Closing event sets it back to False.
+        ' Stays True until the form's Closed event sets it back to False.
         Me.DFReport.IsOpen = True
 
         'Add any initialization after the InitializeComponent() call
@@ -51,7 +51,7 @@ Public Class InternalExamForm
     End Sub
 
     ''' <summary>
-    ''' Close raises Closing, which clears IsOpen, so a deleted report is not left marked open.
+    ''' Close raises Closed, which clears IsOpen, so a deleted report is not left marked open.
     ''' </summary>
     Private Sub mDFReport_Deleting(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mDFReport.Deleting
         Close()
@@ -118,7 +118,7 @@ Public Class InternalExamForm
 
     ' BodyMeasurements Form
 
-    Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' Set IsOpen.
         Me.DFReport.IsOpen = False
         Me.mDFReport = Nothing

@@ -21,7 +21,7 @@ Public Class ToxicologyAndVitreousForm
         Me.Activate()
     End Sub
     Private Sub mDFReport_Deleting(ByVal sender As Object, ByVal e As System.EventArgs) Handles mDFReport.Deleting
-        ' Closing the window also raises Closing, so deleting a report clears its IsOpen flag too.
+        ' Closing the window also raises Closed, so deleting a report clears its IsOpen flag too.
         Me.Close()
     End Sub
 
@@ -36,7 +36,7 @@ Public Class ToxicologyAndVitreousForm
 
         'Add any initialization after the InitializeComponent() call
         mDFReport = dfReport
-        ' Cleared again in the Closing handler. Both steps must stay paired, or the report stays
+        ' Cleared again in the Closed handler. Both steps must stay paired, or the report stays
         ' flagged open after the window closes.
         Me.DFReport.IsOpen = True
 
@@ -81,7 +81,7 @@ Public Class ToxicologyAndVitreousForm
     End Sub
 
 
-    Private Sub BodyMeasurementsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Me.DFReport.IsOpen = False
         Me.mDFReport = Nothing
     End Sub
