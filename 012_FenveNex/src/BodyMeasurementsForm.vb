@@ -191,9 +191,9 @@ Public Class BodyMeasurementsForm
 
     Private Sub mmiDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiDelete.Click
 
-        ' This removes the selection in txtNotes. The resulting TextChanged stores the shortened
-        ' notes in the record.
-        txtNotes.SelectedText = ""
+        ' This removes the selection in the text box that enabled Delete. The resulting TextChanged
+        ' stores the shortened text in the record.
+        CType(ActiveControl, TextBox).SelectedText = ""
 
     End Sub
 

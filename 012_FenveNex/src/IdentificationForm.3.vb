@@ -195,9 +195,9 @@ Partial Public Class IdentificationForm
 
     Private Sub mmiDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mmiDelete.Click
 
-        ' Delete is the only edit command that acts: it removes the selection in txtNotes,
-        ' whichever TextBox enabled the menu.
-        Me.txtNotes.SelectedText = ""
+        ' Delete is the only edit command that acts: it removes the selection in the TextBox
+        ' that enabled the menu.
+        CType(Me.ActiveControl, TextBox).SelectedText = ""
 
     End Sub
 

@@ -134,8 +134,8 @@ Public Class ToxicologyAndVitreousForm
     End Sub
 
     Private Sub mmiDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiDelete.Click
-        ' This acts on txtNotes only, whichever control has focus.
-        Me.txtNotes.SelectedText = ""
+        ' This acts on the focused text box, the one that enabled Delete.
+        CType(Me.ActiveControl, TextBox).SelectedText = ""
     End Sub
 
     Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click

@@ -84,6 +84,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ReportFormsEditDeleteRemovesTheSelectionOfTheActiveBox()
+        Dim main As IDataFilePlugIn = New FenveNex.Main
+        main.NewFile()
+        For Each names In {({"IdentificationForm", "txtPhysicalFeaturesEyeColor"}), ({"BodyMeasurementsForm", "txtHeelToKnee"}), ({"ToxicologyAndVitreousForm", "TextBox1"})}
+            main.Reports.Add(names(0), "Forms", SystemIcons.Application, names(0))
+            Using form = OpenForm(names(0), main.Reports(main.Reports.Count - 1))
+                Dim notes = Box(form, "txtNotes"), active = Box(form, names(1))
+                notes.Text = "notes" : notes.SelectAll()
+                active.Text = "12" : form.ActiveControl = active : active.SelectAll()
+                form.GetType().GetMethod("mnuEdit_Popup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+                Dim delete = CType(form.GetType().GetProperty("mmiDelete", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), MenuItem)
+                Assert.True(delete.Enabled)
+                delete.PerformClick()
+                Assert.Equal({"", "notes"}, {active.Text, notes.Text})
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ImageFormKeepsNotesAndFollowsRenameAndDelete()
         Dim main As IDataFilePlugIn = New FenveNex.Main
         main.NewFile()
