@@ -33,10 +33,10 @@ Public Class FileIDForm
     End Sub
 
     ''' <summary>
-    ''' OK starts disabled in the designer and is enabled once any text is entered.
+    ''' OK starts disabled in the designer and is enabled only while the box holds text.
     ''' </summary>
     Private Sub txtFileID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFileID.TextChanged
-        If (txtFileID.Text <> "") Then btnOK.Enabled = True
+        btnOK.Enabled = (txtFileID.Text <> "")
     End Sub
 
 End Class

@@ -174,6 +174,8 @@ Public Class LibraryTests
             ok.PerformClick()
             Assert.Equal(1, raised)
             Assert.Equal(" ME-07/12 ", form.FileID)
+            form.Controls("txtFileID").Text = ""
+            Assert.False(ok.Enabled)
         End Using
     End Sub
 
