@@ -124,6 +124,7 @@ Public Class BodyMeasurementsForm
         dlgDemo = New DemoDialog("Export", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         dlgDemo.ShowDialog()
+        dlgDemo.Dispose()
 
     End Sub
 
@@ -133,6 +134,7 @@ Public Class BodyMeasurementsForm
         frmDemo = New DemoDialog("Page Setup", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         frmDemo.ShowDialog()
+        frmDemo.Dispose()
 
     End Sub
 
@@ -142,6 +144,7 @@ Public Class BodyMeasurementsForm
         frmDemo = New DemoDialog("Print Preview", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         frmDemo.ShowDialog()
+        frmDemo.Dispose()
 
     End Sub
 
@@ -151,6 +154,7 @@ Public Class BodyMeasurementsForm
         frmDemo = New DemoDialog("Print", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         frmDemo.ShowDialog()
+        frmDemo.Dispose()
 
     End Sub
 
@@ -168,6 +172,7 @@ Public Class BodyMeasurementsForm
         frmDemo = New DemoDialog("Cut", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         frmDemo.ShowDialog()
+        frmDemo.Dispose()
 
     End Sub
 
@@ -177,6 +182,7 @@ Public Class BodyMeasurementsForm
         frmDemo = New DemoDialog("Copy", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         frmDemo.ShowDialog()
+        frmDemo.Dispose()
 
     End Sub
 
@@ -186,6 +192,7 @@ Public Class BodyMeasurementsForm
         frmDemo = New DemoDialog("Paste", System.Reflection.Assembly.GetAssembly(Me.GetType))
 
         frmDemo.ShowDialog()
+        frmDemo.Dispose()
 
     End Sub
 

@@ -125,6 +125,7 @@ Partial Public Class IdentificationForm
         demo = New DemoDialog("Export", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -134,6 +135,7 @@ Partial Public Class IdentificationForm
         Dim demo As New DemoDialog("Page Setup", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -143,6 +145,7 @@ Partial Public Class IdentificationForm
         Dim demo As New DemoDialog("Print Preview", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -151,6 +154,7 @@ Partial Public Class IdentificationForm
         Dim demo As New DemoDialog("Print", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -174,6 +178,7 @@ Partial Public Class IdentificationForm
         Dim demo As New DemoDialog("Cut", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -182,6 +187,7 @@ Partial Public Class IdentificationForm
         Dim demo As New DemoDialog("Copy", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -190,6 +196,7 @@ Partial Public Class IdentificationForm
         Dim demo As New DemoDialog("Paste", Assembly.GetAssembly(Me.GetType))
 
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 

@@ -137,6 +137,7 @@ Public Class InternalExamForm
 
         Dim myDialog As DemoDialog = New DemoDialog("Export", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mmiPageSetup Click
@@ -148,6 +149,7 @@ Public Class InternalExamForm
     Private Sub mmiPageSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPageSetup.Click
         Dim myDialog As DemoDialog = New DemoDialog("Page Setup", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mmiPrintPreview Click
@@ -159,6 +161,7 @@ Public Class InternalExamForm
     Private Sub mmiPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPrintPreview.Click
         Dim myDialog As DemoDialog = New DemoDialog("Print Preview", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mmiPrint Click
@@ -170,6 +173,7 @@ Public Class InternalExamForm
     Private Sub mmiPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPrint.Click
         Dim myDialog As DemoDialog = New DemoDialog("Print", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mnuEdit Popup
@@ -193,6 +197,7 @@ Public Class InternalExamForm
     Private Sub mmiCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiCut.Click
         Dim myDialog As DemoDialog = New DemoDialog("Cut", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mmiCopy Click
@@ -204,6 +209,7 @@ Public Class InternalExamForm
     Private Sub mmiCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiCopy.Click
         Dim myDialog As DemoDialog = New DemoDialog("Copy", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mmiPaste Click
@@ -215,6 +221,7 @@ Public Class InternalExamForm
     Private Sub mmiPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPaste.Click
         Dim myDialog As DemoDialog = New DemoDialog("Paste", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         myDialog.ShowDialog()
+        myDialog.Dispose()
     End Sub
 
     ' mmiDelete Click

@@ -94,21 +94,25 @@ Public Class ToxicologyAndVitreousForm
                     System.Reflection.AssemblyProductAttribute)
         Dim Output As New DemoDialog("Export", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mmiPageSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPageSetup.Click
         Dim Output As New DemoDialog("Page Setup", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mmiPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPrintPreview.Click
         Dim Output As New DemoDialog("Print Preview", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mmiPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPrint.Click
         Dim Output As New DemoDialog("Print", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mnuEdit_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEdit.Popup
@@ -121,16 +125,19 @@ Public Class ToxicologyAndVitreousForm
     Private Sub mmiCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiCut.Click
         Dim Output As New DemoDialog("Cut", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mmiCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiCopy.Click
         Dim Output As New DemoDialog("Copy", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mmiPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPaste.Click
         Dim Output As New DemoDialog("Paste", System.Reflection.Assembly.GetAssembly(Me.GetType))
         Output.ShowDialog()
+        Output.Dispose()
     End Sub
 
     Private Sub mmiDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiDelete.Click
