@@ -212,8 +212,8 @@ Public Class BodyMeasurementsForm
 
     ''' <summary>
     ''' The check matches the exact TextBox type only, so a control derived from TextBox is treated
-    ''' as not a text box. All four items switch on and off together, keyed only on whether a
-    ''' selection exists.
+    ''' as not a text box. Cut, Copy and Delete switch on and off together, keyed only on whether a
+    ''' selection exists; Paste on whether the clipboard holds text.
     ''' </summary>
     Private Sub StateMachineMenus()
 
@@ -239,6 +239,7 @@ Public Class BodyMeasurementsForm
                 mmiDelete.Enabled = False
 
             End If
+            mmiPaste.Enabled = Clipboard.ContainsText()
 
         Else
             ' The active control is NOT a text box - disable the cut,

@@ -227,7 +227,7 @@ Partial Public Class IdentificationForm
 
         ' Menus are enabled only when the focused control is exactly a TextBox with some text
         ' selected. A control derived from TextBox fails this type check and leaves them
-        ' disabled. Paste also depends on having a selection.
+        ' disabled. Paste then depends on the clipboard holding text, not on a selection.
         If Me.ActiveControl.GetType.Equals(GetType(TextBox)) AndAlso CType(Me.ActiveControl, TextBox).SelectionLength > 0 Then
 
             Me.mmiCut.Enabled = True
@@ -243,6 +243,7 @@ Partial Public Class IdentificationForm
             Me.mmiDelete.Enabled = False
 
         End If
+        Me.mmiPaste.Enabled = Me.ActiveControl.GetType.Equals(GetType(TextBox)) AndAlso Clipboard.ContainsText()
 
     End Sub
 

@@ -282,6 +282,8 @@ Public Class InternalExamForm
             mmiPaste.Enabled = False
             mmiDelete.Enabled = False
         End If
+        ' Paste needs text on the clipboard, not a selection.
+        mmiPaste.Enabled = Not Me.ActiveControl Is Nothing AndAlso Me.ActiveControl.GetType().Equals(GetType(TextBox)) AndAlso Clipboard.ContainsText()
     End Sub
 #End Region ' State Machine Functions
 

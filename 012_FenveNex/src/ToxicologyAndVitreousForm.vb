@@ -152,8 +152,8 @@ Public Class ToxicologyAndVitreousForm
     End Sub
 
     Private Sub StateMachineMenus()
-        ' The type check is exact, so a control derived from TextBox does not count. Paste also
-        ' needs a non-empty selection here.
+        ' The type check is exact, so a control derived from TextBox does not count. Paste then
+        ' needs text on the clipboard, not a selection.
         If Me.ActiveControl.GetType.Equals(GetType(TextBox)) AndAlso CType(Me.ActiveControl, TextBox).SelectionLength > 0 Then
             mmiCut.Enabled = True
             mmiCopy.Enabled = True
@@ -165,6 +165,7 @@ Public Class ToxicologyAndVitreousForm
             mmiPaste.Enabled = False
             mmiDelete.Enabled = False
         End If
+        mmiPaste.Enabled = Me.ActiveControl.GetType.Equals(GetType(TextBox)) AndAlso Clipboard.ContainsText()
     End Sub
 
 
