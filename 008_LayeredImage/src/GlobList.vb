@@ -48,9 +48,9 @@ Public Class GlobList
 		End Get
 		Set(ByVal value As Glob)
 			' The lock check comes before the identity check, so even assigning the same glob to a
-			' locked slot throws LayerLockedException.
+			' locked slot throws GlobLockedException.
 			If Me.Item(index).Locked Then
-				Throw New LayerLockedException()
+				Throw New GlobLockedException()
 			End If
 
 			If List.Item(index) Is value Then
@@ -200,6 +200,19 @@ Public Class GlobList
 		Dim removedGlob As Glob = DirectCast(value, Glob)
 		RemoveHandler removedGlob.GraphicsChanged, AddressOf HandleItemGraphicsChanged
 		RemoveHandler removedGlob.Dirtied, AddressOf HandleItemDirtied
+	End Sub
+
+	'Overrides the default behaviour, so the new glob is hooked and the replaced one unhooked.
+	Protected Overrides Sub OnSet(ByVal index As Integer, ByVal oldValue As Object, ByVal newValue As Object)
+		Me.OnInsert(index, newValue)
+		Me.OnRemove(index, oldValue)
+	End Sub
+
+	'Overrides the default behaviour, so the cleared globs are unhooked.
+	Protected Overrides Sub OnClear()
+		For idx As Integer = 0 To Me.Count - 1
+			Me.OnRemove(idx, List.Item(idx))
+		Next
 	End Sub
 
 	'Overrides the default behaviour, to add event handling.

@@ -308,6 +308,7 @@ End Class
         AddHandler lyr.GraphicsChanged, AddressOf HandleItemGraphicsChanged
         AddHandler lyr.GlobAdded, AddressOf HandleItemSubItemAdded
         AddHandler lyr.GlobRemoved, AddressOf HandleItemSubItemRemoved
+        AddHandler lyr.GlobSelectableChanged, AddressOf HandleItemSubSelectableChanged
         AddHandler lyr.Dirtied, AddressOf HandleItemDirtied
 
     End Sub
@@ -334,8 +335,26 @@ End Class
         RemoveHandler lyr.GraphicsChanged, AddressOf HandleItemGraphicsChanged
         RemoveHandler lyr.GlobAdded, AddressOf HandleItemSubItemAdded
         RemoveHandler lyr.GlobRemoved, AddressOf HandleItemSubItemRemoved
+        RemoveHandler lyr.GlobSelectableChanged, AddressOf HandleItemSubSelectableChanged
         RemoveHandler lyr.Dirtied, AddressOf HandleItemDirtied
 
+    End Sub
+
+    ''' <summary>
+    ''' A replacing layer is hooked and the replaced one unhooked, as Insert and Remove do.
+    ''' </summary>
+    Protected Overrides Sub OnSet(ByVal index As Integer, ByVal oldValue As Object, ByVal newValue As Object)
+        OnInsert(index, newValue)
+        OnRemove(index, oldValue)
+    End Sub
+
+    ''' <summary>
+    ''' Clear unhooks every layer it takes out.
+    ''' </summary>
+    Protected Overrides Sub OnClear()
+        For i As Integer = 0 To Count - 1
+            OnRemove(i, List.Item(i))
+        Next i
     End Sub
 
     ''' <summary>

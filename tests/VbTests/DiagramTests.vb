@@ -149,6 +149,25 @@ Public Class DiagramTests
     End Sub
 
     <Fact>
+    Public Sub ListsForwardOnlyItemsHeldAfterReplaceOrClear()
+        Dim layers As New LayerList, globs As New GlobList, log As New List(Of String)
+        AddHandler layers.LayerNameChanged, Sub(s, e) log.Add("L" & e.Index)
+        AddHandler globs.Dirtied, Sub(s, e) log.Add("G")
+        Dim a As New Layer("a"), b As New Layer("b"), g As New Glob(Mark(), Point.Empty), h As New Glob(Mark(), Point.Empty)
+        layers.Add(a)
+        globs.Add(g)
+        layers(0) = b
+        globs(0) = h
+        log.Clear()
+        a.Name = "x" : g.Rotation = 1 ' replaced
+        b.Name = "y" : h.Rotation = 1 ' held
+        layers.Clear()
+        globs.Clear()
+        b.Name = "z" : h.Rotation = 2 ' cleared
+        Assert.Equal({"L0", "G"}, log)
+    End Sub
+
+    <Fact>
     Public Sub DiagramRemovesALayerOnlyWithItsFirstGlob()
         Dim list As New DFDiagram.DFDiagramList, layers = AddDiagram(list).Diagram.Layers
         layers.Add(CStr(""), "A", Mark(), Point.Empty)
