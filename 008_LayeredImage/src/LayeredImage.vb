@@ -35,6 +35,15 @@ Public Class LayeredImage
         Me.mLayers = layers.Clone
     End Sub
 
+    ''' <summary>
+    ''' Field initializers do not run on deserialization, so a loaded picture starts here with no
+    ''' selection.
+    ''' </summary>
+    <System.Runtime.Serialization.OnDeserialized()> _
+    Private Sub OnDeserialized(ByVal context As System.Runtime.Serialization.StreamingContext)
+        mSelectedIndices = New DoubleIndex(-1, -1)
+    End Sub
+
 #End Region
 
 #Region "Public Properties"
@@ -178,9 +187,12 @@ Public Class LayeredImage
     End Sub
 
     Private Sub mLayers_LayerRemoved(ByVal sender As Object, ByVal e As LayerListItemEventArgs) Handles mLayers.LayerRemoved
-        ' Removing the selected layer clears the whole selection.
+        ' Removing the selected layer clears the whole selection; removing an earlier one moves
+        ' the selection down with its layer.
         If e.Index = SelectedIndices.layerIndex Then
             SelectedIndices = New DoubleIndex(-1, -1)
+        ElseIf e.Index < SelectedIndices.layerIndex Then
+            SelectedIndices = New DoubleIndex(SelectedIndices.layerIndex - 1, SelectedIndices.globIndex)
         End If
         RaiseEvent LayerRemoved(Me, e)
 
@@ -194,9 +206,12 @@ Public Class LayeredImage
     End Sub
 
     Private Sub mLayers_GlobRemoved(ByVal sender As Object, ByVal e As LayerListSubItemEventArgs) Handles mLayers.GlobRemoved
-        ' The selection is cleared only when the removed glob is exactly the selected one.
+        ' The selection is cleared only when the removed glob is exactly the selected one, and
+        ' moves down with its glob when an earlier glob of its layer goes.
         If SelectedIndices.Equals(e.Indices.ToDoubleIndex) Then
             SelectedIndices = New DoubleIndex(-1, -1)
+        ElseIf e.Indices.LayerIndex = SelectedIndices.layerIndex AndAlso e.Indices.GlobIndex < SelectedIndices.globIndex Then
+            SelectedIndices = New DoubleIndex(SelectedIndices.layerIndex, SelectedIndices.globIndex - 1)
         End If
         RaiseEvent GlobRemoved(Me, e)
 

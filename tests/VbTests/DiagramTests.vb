@@ -149,6 +149,20 @@ Public Class DiagramTests
     End Sub
 
     <Fact>
+    Public Sub SelectionFollowsItsGlobWhenAnEarlierGlobOrLayerGoes()
+        Dim img As New LayeredImage.LayeredImage(New Bitmap(10, 10))
+        For i = 0 To 2
+            img.Layers.Add(CStr(""), "T", Mark(), Point.Empty)
+        Next
+        img.Layers(2).Globs.Add(Mark(), Point.Empty)
+        img.SelectedIndices = New DoubleIndex(2, 1)
+        Dim selected = img.SelectedGlob
+        img.Layers(2).Globs.RemoveAt(0)
+        img.Layers.RemoveAt(0)
+        Assert.Same(selected, img.SelectedGlob)
+    End Sub
+
+    <Fact>
     Public Sub ListsForwardOnlyItemsHeldAfterReplaceOrClear()
         Dim layers As New LayerList, globs As New GlobList, log As New List(Of String)
         AddHandler layers.LayerNameChanged, Sub(s, e) log.Add("L" & e.Index)
@@ -165,6 +179,21 @@ Public Class DiagramTests
         globs.Clear()
         b.Name = "z" : h.Rotation = 2 ' cleared
         Assert.Equal({"L0", "G"}, log)
+    End Sub
+
+    <Fact>
+    Public Sub LoadedPictureStartsWithNoSelectionAndSelects()
+        Dim img As New LayeredImage.LayeredImage(New Bitmap(10, 10)), stream As New IO.MemoryStream, changes = 0
+        img.Layers.Add(CStr(""), "T", Mark(), Point.Empty)
+        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        formatter.Serialize(stream, img)
+        stream.Position = 0
+        Dim loaded = CType(formatter.Deserialize(stream), LayeredImage.LayeredImage)
+        AddHandler loaded.SelectedIndicesChanged, Sub(s, e) changes += 1
+        Assert.Null(loaded.SelectedGlob)
+        loaded.SelectedIndices.SetIndices(0, 0)
+        Assert.Same(loaded.Layers(0).Globs(0), loaded.SelectedGlob)
+        Assert.Equal(1, changes)
     End Sub
 
     <Fact>
