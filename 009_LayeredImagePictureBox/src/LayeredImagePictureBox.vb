@@ -72,12 +72,15 @@ Public Class LayeredImagePictureBox
         g.Clear(BackColor)
 
         If Not Me.LayeredImage Is Nothing Then
-            g.DrawImage(Me.LayeredImage.ToBitmap(g), 0, 0)
+            Dim layered As Bitmap = Me.LayeredImage.ToBitmap(g)
+            g.DrawImage(layered, 0, 0)
+            layered.Dispose()
             g.FillRectangles(System.Drawing.Brushes.Lime, mSelectionBoxes)
         End If
 
         e.Graphics.DrawImage(bmp, 0, 0)
         g.Dispose()
+        bmp.Dispose()
     End Sub
 
     Protected Overloads Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
