@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Drawing;
 using System.IO;
 using System.Reflection;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
 using System.Windows.Forms;
 using BinarySerialization;
@@ -23,6 +24,8 @@ public class BinarySerializationTests
         persist.Dirty();
         Assert.Null(persist.ToFile(path, new ArrayList { "case", 7 }));
         Assert.Equal(new ArrayList { "case", 7 }, (ArrayList)persist.FromFile(path));
+        using (new FileStream(path, FileMode.Open, FileAccess.Read, FileShare.Read))
+            Assert.Equal(new ArrayList { "case", 7 }, (ArrayList)persist.FromFile(path));
         Assert.Equal(path, persist.FileName);
         Assert.False(persist.IsNew || persist.IsDirty);
         persist.NewFile();
@@ -32,6 +35,9 @@ public class BinarySerializationTests
         Assert.IsAssignableFrom<IOException>(persist.ToFile(Path.Combine(path, "x"), "text"));
         Assert.Equal("", persist.FileName);
         Assert.True(persist.IsNew);
+
+        Assert.Null(persist.ToFile(path, new Hashtable()));
+        Assert.IsType<SerializationException>(persist.FromFile(path));
     }
 
     [Fact]

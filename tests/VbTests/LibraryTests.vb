@@ -44,6 +44,20 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
+    Public Sub DataIconListLoadsOnlyIconFiles()
+        Dim folder As String = IO.Path.GetDirectoryName(GetType(DI.DataIconList).Assembly.Location)
+        For Each name In {"tbric.dat", "dgmtbxic.dat", "imgtbxic.dat", "dgmdatic.dat"}
+            ' Held open by another reader: a load only reads.
+            Using reader As New IO.FileStream(IO.Path.Combine(folder, name), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                Assert.Null(New DI.DataIconList().FromFile(reader.Name))
+            End Using
+        Next
+        Dim path As String = IO.Path.GetTempFileName()
+        Assert.Null(New DI.CodeLib.Serialization.Binary.ClosedFormatFilePersist().ToFile(path, New Hashtable))
+        Assert.IsType(Of Runtime.Serialization.SerializationException)(New DI.DataIconList().FromFile(path))
+    End Sub
+
+    <Fact>
     Public Sub DataIconOpenPersistWalksFileStates()
         Dim persist As New DI.CodeLib.Serialization.Binary.OpenFormatFilePersist, log As String = ""
         AddHandler persist.FileStateChanged, Sub(s, e) log &= $"{e.PreviousFileState}>{e.CurrentFileState} "
