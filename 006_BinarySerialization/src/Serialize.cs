@@ -22,9 +22,15 @@ namespace BinarySerialization
       System.IO.FileStream fs = new System.IO.FileStream(fileName, System.IO.FileMode.Create);
       StreamingContext c = new StreamingContext(StreamingContextStates.Persistence);
       BinaryFormatter b = new BinaryFormatter(null, c);
-      b.Serialize(fs, obj);
-      fs.Flush();
-      fs.Close();
+      try
+      {
+        b.Serialize(fs, obj);
+        fs.Flush();
+      }
+      finally
+      {
+        fs.Close();
+      }
     }
   }
 }

@@ -15,9 +15,12 @@ NotInheritable Class Serialize
         Dim sc As StreamingContext = New StreamingContext(StreamingContextStates.All)
         Dim bf As BinaryFormatter = New BinaryFormatter(Nothing, sc)
 
-        bf.Serialize(fs, obj)
-        fs.Flush()
-        fs.Close()
+        Try
+            bf.Serialize(fs, obj)
+            fs.Flush()
+        Finally
+            fs.Close()
+        End Try
     End Sub
 
 End Class
