@@ -137,12 +137,13 @@ namespace BinarySerialization
     public bool ToFile(object obj)
     {
       BinaryFormatter f = new BinaryFormatter();
+      mFileStream.SetLength(0);
       f.Serialize(mFileStream, obj);
 
       mFileStream.Flush();
       SetIsDirty(false);
       SetState(IOpenFormatFilePersist.FileStates.Open);
-      return default(bool);
+      return true;
     }
 
     public bool ToFile(object obj, string fileName)
@@ -154,8 +155,8 @@ namespace BinarySerialization
         SetState(IOpenFormatFilePersist.FileStates.NoFile);
       }
       mFileStream = new System.IO.FileStream(fileName, System.IO.FileMode.Create);
-      ToFile(obj);
-      return default(bool);
+      mFileInfo = new System.IO.FileInfo(fileName);
+      return ToFile(obj);
     }
 
     public bool CloseFile()

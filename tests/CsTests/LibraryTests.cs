@@ -51,7 +51,7 @@ public class BinarySerializationTests
         string path = Path.GetTempFileName();
         persist.NewFile();
         persist.Dirty();
-        persist.ToFile("saved", path);
+        Assert.True(persist.ToFile("saved", path));
         Assert.False(persist.IsDirty);
         persist.CloseFile();
         Assert.Equal("saved", new BinaryFormatter().Deserialize(new MemoryStream(File.ReadAllBytes(path))));

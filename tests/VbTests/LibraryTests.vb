@@ -64,7 +64,7 @@ Public Class LibraryTests
         AddHandler persist.IsDirtyChanged, Sub() log &= "dirty "
         persist.NewFile()
         persist.Dirty()
-        persist.ToFile("saved", IO.Path.GetTempFileName())
+        Assert.True(persist.ToFile("saved", IO.Path.GetTempFileName()))
         persist.CloseFile()
         Assert.Equal("NoFile>NewFile dirty dirty NewFile>Open Open>NoFile ", log)
     End Sub

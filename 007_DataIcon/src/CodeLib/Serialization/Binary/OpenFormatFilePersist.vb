@@ -88,11 +88,13 @@ Public Class OpenFormatFilePersist
 
     Public Function ToFile(ByVal obj As Object) As Boolean
         Dim bf As New BinaryFormatter
+        mFileStream.SetLength(0)
         bf.Serialize(mFileStream, obj)
         mFileStream.Flush()
 
         SetIsDirty(False)
         SetState(IOpenFormatFilePersist.FileStates.Open)
+        Return True
     End Function
     Public Function ToFile(ByVal obj As Object, ByVal fileName As String) As Boolean
 
@@ -102,7 +104,8 @@ Public Class OpenFormatFilePersist
         End If
 
         mFileStream = New FileStream(fileName, FileMode.Create)
-        ToFile(obj)
+        mFileInfo = New FileInfo(fileName)
+        Return ToFile(obj)
     End Function
 
     Public Function CloseFile() As Boolean
