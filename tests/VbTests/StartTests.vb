@@ -35,6 +35,8 @@ Public Class StartTests
             Assert.Equal("b.c.jpg", PlugInManager.CodeLib.IO.FileInformation.GetFileFullTitle(path))
         Next
         Assert.Equal("b", PlugInManager.CodeLib.IO.FileInformation.GetFileTitle("b.jpg"))
+        Assert.Equal("photo", DataFile.CodeLib.IO.FileInformation.GetFileTitle("C:\my.pics\photo"))
+        Assert.Equal("", DataFile.CodeLib.IO.FileInformation.GetExtension("C:\my.pics\photo"))
         Assert.Throws(Of ArgumentOutOfRangeException)(Function() DataFile.CodeLib.IO.FileInformation.GetDirectory("b.jpg"))
     End Sub
 End Class

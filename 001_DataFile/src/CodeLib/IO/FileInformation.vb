@@ -17,8 +17,10 @@ Namespace CodeLib.IO
         Friend Shared Function GetExtension(ByVal fileName As String) As String
 
             ' The result keeps the dot, e.g. "C:\data\a.txt" gives ".txt". A name with no dot
-            ' throws ArgumentOutOfRangeException.
-            Return fileName.Substring(fileName.LastIndexOf("."))
+            ' gives "".
+            Dim dot As Integer = fileName.LastIndexOf(".")
+            If dot <= fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) Then Return ""
+            Return fileName.Substring(dot)
 
         End Function
 
@@ -42,9 +44,11 @@ Namespace CodeLib.IO
 
             Dim start As Integer = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1
             Dim length As Integer = fileName.LastIndexOf(".")
+            If length < start Then length = fileName.Length
 
             ' Here length holds the last dot's index, so only the final extension goes:
-            ' "C:\data\a.b.txt" has start 8 and dot 11, giving "a.b".
+            ' "C:\data\a.b.txt" has start 8 and dot 11, giving "a.b". A name with no dot
+            ' comes back whole.
             Return fileName.Substring(start, length - start)
 
         End Function
