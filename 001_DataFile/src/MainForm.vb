@@ -708,6 +708,7 @@ Public Class MainForm
         Dim demo As DemoDialog
         demo = New DemoDialog("Export To DataPlayer", PlugIns.SelectedAssembly)
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -839,6 +840,7 @@ Public Class MainForm
         Dim demo As DemoDialog
         demo = New DemoDialog("Help Contents", PlugIns.SelectedAssembly)
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -851,6 +853,7 @@ Public Class MainForm
         Dim demo As DemoDialog
         demo = New DemoDialog("Help Index", PlugIns.SelectedAssembly)
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 
@@ -863,6 +866,7 @@ Public Class MainForm
         Dim demo As DemoDialog
         demo = New DemoDialog("Help Search", PlugIns.SelectedAssembly)
         demo.ShowDialog()
+        demo.Dispose()
 
     End Sub
 

@@ -64,7 +64,9 @@ Public Class NewDiagramDialog
         For Each diagramSeed In mDiagramSeeds
             ' Each seed adds exactly one image, in list order, so image i stands for seed i.
             ' OnOkClick relies on this to map an item back to its seed.
-            imlIcons.Images.Add(New System.Drawing.Icon(diagramSeed.Icon, imlIcons.ImageSize))
+            Using icon As New System.Drawing.Icon(diagramSeed.Icon, imlIcons.ImageSize)
+                imlIcons.Images.Add(icon)
+            End Using
 
             ' Tabs were added in Categories order, so IndexOf finds the matching tab. A
             ' category missing from Categories gives -1 and throws.

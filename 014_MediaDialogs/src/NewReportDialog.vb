@@ -62,7 +62,9 @@ Public Class NewReportDialog
             reportSeed = mReportSeeds.Item(i)
             ' Each seed adds exactly one image, in list order, so image i stands for seed i.
             ' OnOkClick uses this to turn an item back into its seed.
-            imlIcons.Images.Add(New System.Drawing.Icon(reportSeed.Icon, imlIcons.ImageSize))
+            Using icon As New System.Drawing.Icon(reportSeed.Icon, imlIcons.ImageSize)
+                imlIcons.Images.Add(icon)
+            End Using
 
             ' Tabs follow Categories order. A category that is not listed gives -1 and throws.
             tab = tacCategories.TabPages(mReportSeeds.Categories.IndexOf(reportSeed.Category))
