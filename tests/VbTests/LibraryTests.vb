@@ -88,6 +88,18 @@ Public Class LibraryTests
     End Sub
 
     <Theory>
+    <InlineData(GetType(FenveNex.CodeLib.Strings.CaseInsensitiveStringDictionary))>
+    <InlineData(GetType(Global.DFDiagram.CodeLib.Strings.CaseInsensitiveStringDictionary))>
+    Public Sub StringDictionariesStoreANewEmptyValue(type As Type)
+        Dim fields As Object = Activator.CreateInstance(type)
+        Dim dirtied As Integer, count As EventHandler = Sub() dirtied += 1, ev As EventInfo = type.GetEvent("Dirtied")
+        ev.AddEventHandler(fields, [Delegate].CreateDelegate(ev.EventHandlerType, count.Target, count.Method))
+        fields("Blank") = ""
+        Assert.True(fields.Contains("blank"))
+        Assert.Equal(1, dirtied)
+    End Sub
+
+    <Theory>
     <InlineData(GetType(Global.DataFile.CodeLib.IO.ImageFileList))>
     <InlineData(GetType(FenveNex.CodeLib.IO.ImageFileList))>
     <InlineData(GetType(PlugInManager.CodeLib.IO.ImageFileList))>

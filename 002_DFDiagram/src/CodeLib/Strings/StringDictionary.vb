@@ -33,9 +33,10 @@ Namespace CodeLib.Strings
         Return CStr(Me.Dictionary.Item(key))
       End Get
       Set(ByVal Value As String)
-        ' Dirtied is raised only when the stored text actually changes, so assigning the same
-        ' value again stays quiet.
-        If Me.Item(key) <> Value Then
+        ' Dirtied is raised only when the key is new or the stored text actually changes, so
+        ' assigning the same value again stays quiet. VB's <> takes Nothing as "", so a missing
+        ' key is checked apart.
+        If Not Me.Dictionary.Contains(key) OrElse Me.Item(key) <> Value Then
           ' Writing through Dictionary.Item runs the OnSet hooks, not OnInsertComplete, so this is
           ' the only Dirtied raised here, even for a new key.
           Me.Dictionary.Item(key) = Value

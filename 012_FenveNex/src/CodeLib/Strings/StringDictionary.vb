@@ -33,8 +33,9 @@ Namespace CodeLib.Strings
             End Get
             Set(ByVal value As String)
                 ' Compares through Me so an override of Item applies to the lookup; an equal value
-                ' writes nothing and raises no event.
-                If Me(key) <> value Then
+                ' on an existing key writes nothing and raises no event. VB's <> takes Nothing as
+                ' "", so a missing key is checked apart.
+                If Not MyBase.Dictionary.Contains(key) OrElse Me(key) <> value Then
                     MyBase.Dictionary(key) = value
                     ' Writing through the Dictionary indexer runs OnSet and OnSetComplete, never
                     ' OnInsertComplete, so Dirtied is raised here even when the key is new.
