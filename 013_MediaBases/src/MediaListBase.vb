@@ -124,6 +124,17 @@
   End Sub
 #End Region
 
+#Region "Set Item"
+  ''' <summary>
+  ''' Setting through the indexer runs neither OnInsert nor OnRemove, so the new item is hooked and
+  ''' the replaced one unhooked here, as Add and Remove do.
+  ''' </summary>
+  Protected Overrides Sub OnSet(ByVal index As Integer, ByVal oldValue As Object, ByVal newValue As Object)
+    OnInsert(index, newValue)
+    OnRemove(index, oldValue)
+  End Sub
+#End Region
+
 #Region "Raise Dirtied"
   ''' <summary>
   ''' Protected so subclasses can report changes through the same event.

@@ -57,6 +57,23 @@ public class BinarySerializationTests
     }
 }
 
+public class DFImageListTests
+{
+    [Fact]
+    public void ReplacedImageIsUnhookedAndNewOneHooked()
+    {
+        var images = new DFImage.DFImageList();
+        var changed = new List<int>();
+        images.ItemImageChanged += (s, e) => changed.Add(e.Index);
+        images.Add("Front", new Bitmap(1, 1));
+        DFImage.DFImage front = images[0], back = new DFImage.DFImage("Back", new Bitmap(1, 1));
+        images[0] = back;
+        front.Image = new Bitmap(1, 1);
+        back.Image = new Bitmap(1, 1);
+        Assert.Equal(new[] { 0, 0 }, changed);
+    }
+}
+
 public class ToolbarTests
 {
     static Form Host(ToolBar bar, int buttons)

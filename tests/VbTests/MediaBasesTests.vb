@@ -26,6 +26,29 @@ Public Class MediaBasesTests
     End Sub
 
     <Fact>
+    Public Sub ReplacedItemIsUnhookedAndNewOneHooked()
+        Dim reports As New DFReportList, log As New List(Of String)
+        AddHandler reports.ItemNameChanged, Sub(s, e) log.Add("name " & e.Index)
+        AddHandler reports.ItemFormNameChanged, Sub(s, e) log.Add("form " & e.Index)
+        reports.Add("Identification", "IdentificationForm")
+        Dim old As DFReport.DFReport = reports(0), report As New DFReport.DFReport("Toxicology", "ToxicologyAndVitreousForm")
+        AddHandler old.Deleting, Sub() log.Add("deleting")
+        reports(0) = report
+        old.Name = "Old" : old.FormName = "OldForm"
+        report.Name = "New" : report.FormName = "NewForm"
+        Assert.Equal({"deleting", "name 0", "form 0"}, log)
+
+        Dim diagrams As New DFDiagram.DFDiagramList, changed As New List(Of Integer)
+        AddHandler diagrams.ItemDiagramChanged, Sub(s, e) changed.Add(e.Index)
+        diagrams.Add("Front", New Bitmap(1, 1))
+        Dim front As DFDiagram.DFDiagram = diagrams(0), back As New DFDiagram.DFDiagram("Back", New Bitmap(1, 1))
+        diagrams(0) = back
+        front.Diagram = New LayeredImage.LayeredImage(New Bitmap(1, 1))
+        back.Diagram = New LayeredImage.LayeredImage(New Bitmap(1, 1))
+        Assert.Equal({0}, changed)
+    End Sub
+
+    <Fact>
     Public Sub CloneKeepsFieldsApart()
         Dim report As New DFReport.DFReport("Identification", "Forms", "IdentificationForm")
         report.Fields("Notes") = "first"
