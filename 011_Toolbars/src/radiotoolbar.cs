@@ -103,10 +103,10 @@ namespace Toolbars
             }
             set
             {
-                // A non-negative index only pushes the new button. Any previously pushed button
-                // keeps its state here.
+                // A non-negative index pushes the new button and releases the one selected before.
                 if (SelectedIndex != value) {
                     if (value > -1) {
+                        if (SelectedIndex > -1) Buttons[SelectedIndex].Pushed = false;
                         mSelectedIndex = value;
                         Buttons[value].Pushed = true;
                     } else {
@@ -137,6 +137,8 @@ namespace Toolbars
                     }
                 }
 
+                mSelectedIndex = Buttons.IndexOf(e.Button);
+
                 // we need to notify parent that an event occured
                 if (ButtonClickEvent != null)
                     ButtonClickEvent(this, e);
@@ -145,6 +147,8 @@ namespace Toolbars
 
         protected override void OnControlAdded(ControlEventArgs e)
         {
+            base.OnControlAdded(e);
+
             // add an event to know if the div changes its state
             e.Control.EnabledChanged += HandleToolBarButtonEnabledChanged;
 
@@ -159,14 +163,15 @@ namespace Toolbars
 
         protected override void OnControlRemoved(ControlEventArgs e)
         {
+            base.OnControlRemoved(e);
+
             // remove the event that mantains the state
             e.Control.EnabledChanged -= HandleToolBarButtonEnabledChanged;
 
-            // When the default falls past the end, it returns to 0 if more than one button
-            // remains. Otherwise the field is set to -1 directly, bypassing the setter's range
-            // check.
+            // When the default falls past the end, it returns to 0 if any button remains.
+            // Otherwise the field is set to -1 directly, bypassing the setter's range check.
             if (DefaultIndex >= Buttons.Count) {
-                if (Buttons.Count > 1) {
+                if (Buttons.Count > 0) {
                     DefaultIndex = 0;
                 } else {
                     mDefaultIndex = -1;
@@ -178,7 +183,7 @@ namespace Toolbars
 
         private void HandleToolBarButtonEnabledChanged(object sender, EventArgs e)
         {
-            ToolBarButton myItem = (ToolBarButton)sender;
+            Control myItem = (Control)sender;
 
             if (myItem.Enabled != true) {
             }

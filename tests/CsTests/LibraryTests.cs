@@ -111,7 +111,7 @@ public class ToolbarTests
             bar.SelectedIndex = 1;
             bar.SelectedItem = bar.Buttons[2];
             Assert.Equal(2, bar.SelectedIndex);
-            Assert.True(bar.Buttons[1].Pushed && bar.Buttons[2].Pushed);
+            Assert.True(!bar.Buttons[1].Pushed && bar.Buttons[2].Pushed);
             bar.SelectedItem = new ToolBarButton();
             Assert.Null(bar.SelectedItem);
             Assert.False(bar.Buttons[2].Pushed);
@@ -121,6 +121,20 @@ public class ToolbarTests
             Assert.Equal(new[] { bar.Buttons[0] }, clicked);
             Assert.True(bar.Buttons[0].Pushed);
             Assert.False(bar.Buttons[1].Pushed);
+            Assert.Equal(0, bar.SelectedIndex);
+
+            var hosted = new List<Control>();
+            bar.ControlAdded += (s, e) => hosted.Add(e.Control);
+            bar.ControlRemoved += (s, e) => hosted.Remove(e.Control);
+            var box = new TextBox();
+            bar.Controls.Add(box);
+            Assert.Equal(new Control[] { box }, hosted);
+            box.Enabled = false;
+            bar.Buttons.RemoveAt(2);
+            bar.Buttons.RemoveAt(1);
+            bar.Controls.Remove(box);
+            Assert.Empty(hosted);
+            Assert.Equal(0, bar.DefaultIndex);
         }
     }
 
