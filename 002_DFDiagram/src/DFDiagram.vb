@@ -61,8 +61,10 @@ Imports DFDiagram.CodeLib.Strings
 
   Private Sub mDiagram_GlobRemoved(ByVal sender As Object, ByVal e As LayeredImage.LayerListSubItemEventArgs) Handles mDiagram.GlobRemoved
 
+    RaiseEvent GlobRemoved(Me, e)
+
     ' Removing the glob at index 0 of a layer removes that whole layer. Glob removals at other
-    ' indices are ignored here.
+    ' indices are only passed on.
     If e.Indices.GlobIndex = 0 Then
       Diagram.Layers.RemoveAt(e.Indices.LayerIndex)
     End If
