@@ -63,6 +63,23 @@ public class BinarySerializationTests
     }
 }
 
+public class DFImageListTests
+{
+    [Fact]
+    public void ReplacedImageIsUnhookedAndNewOneHooked()
+    {
+        var images = new DFImage.DFImageList();
+        var changed = new List<int>();
+        images.ItemImageChanged += (s, e) => changed.Add(e.Index);
+        images.Add("Front", new Bitmap(1, 1));
+        DFImage.DFImage front = images[0], back = new DFImage.DFImage("Back", new Bitmap(1, 1));
+        images[0] = back;
+        front.Image = new Bitmap(1, 1);
+        back.Image = new Bitmap(1, 1);
+        Assert.Equal(new[] { 0, 0 }, changed);
+    }
+}
+
 public class ToolbarTests
 {
     static Form Host(ToolBar bar, int buttons)
@@ -100,7 +117,7 @@ public class ToolbarTests
             bar.SelectedIndex = 1;
             bar.SelectedItem = bar.Buttons[2];
             Assert.Equal(2, bar.SelectedIndex);
-            Assert.True(bar.Buttons[1].Pushed && bar.Buttons[2].Pushed);
+            Assert.True(!bar.Buttons[1].Pushed && bar.Buttons[2].Pushed);
             bar.SelectedItem = new ToolBarButton();
             Assert.Null(bar.SelectedItem);
             Assert.False(bar.Buttons[2].Pushed);
@@ -110,6 +127,20 @@ public class ToolbarTests
             Assert.Equal(new[] { bar.Buttons[0] }, clicked);
             Assert.True(bar.Buttons[0].Pushed);
             Assert.False(bar.Buttons[1].Pushed);
+            Assert.Equal(0, bar.SelectedIndex);
+
+            var hosted = new List<Control>();
+            bar.ControlAdded += (s, e) => hosted.Add(e.Control);
+            bar.ControlRemoved += (s, e) => hosted.Remove(e.Control);
+            var box = new TextBox();
+            bar.Controls.Add(box);
+            Assert.Equal(new Control[] { box }, hosted);
+            box.Enabled = false;
+            bar.Buttons.RemoveAt(2);
+            bar.Buttons.RemoveAt(1);
+            bar.Controls.Remove(box);
+            Assert.Empty(hosted);
+            Assert.Equal(0, bar.DefaultIndex);
         }
     }
 
