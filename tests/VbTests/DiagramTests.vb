@@ -175,6 +175,7 @@ Public Class DiagramTests
     <Fact>
     Public Sub LegendNotationCountsLikeSpreadsheetColumns()
         Assert.Equal({"A", "Z", "AA", "AZ", "BA", "ZZ", "AAA"}, {0, 25, 26, 51, 52, 701, 702}.Select(Function(i) Legend(i)))
+        Assert.Equal({"AZY", "AZZ", "BAA", "ZZZ", "AAAA"}, {1376, 1377, 1378, 18277, 18278}.Select(Function(i) Legend(i)))
         Assert.Null(Legend(-1))
     End Sub
 
