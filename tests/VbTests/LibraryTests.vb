@@ -118,6 +118,14 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
+    Public Sub ListViewItemsCompareByIndex()
+        Dim list As New ListView, comparer As New FenveNex.CodeLib.UI.ListControls.ListViews.ComparerByIndex
+        list.Items.AddRange({New ListViewItem("a"), New ListViewItem("b")})
+        Assert.Equal({-1, 1, 0}, {comparer.Compare(list.Items(0), list.Items(1)),
+            comparer.Compare(list.Items(1), list.Items(0)), comparer.Compare(list.Items(1), list.Items(1))})
+    End Sub
+
+    <Fact>
     Public Sub AspectPictureBoxLaysOutImage()
         Using form As New Form, box As New PictureBoxes.AspectPictureBox With {.Size = New Size(88, 80)}
             form.Controls.Add(box)

@@ -71,7 +71,8 @@ Namespace CodeLib.UI.ListControls.ListViews
 
             ' x and y must be ListViewItem; DirectCast throws InvalidCastException for any other
             ' type.
-            If DirectCast(x, ListViewItem).Index > DirectCast(y, ListViewItem).Index Then Return -1
+            If DirectCast(x, ListViewItem).Index > DirectCast(y, ListViewItem).Index Then Return 1
+            If DirectCast(x, ListViewItem).Index = DirectCast(y, ListViewItem).Index Then Return 0
 
             Return -1
 
