@@ -135,7 +135,7 @@ Public Class DiagramForm
 			Me.Text = "Diagram - " & .Name
 			txtNotes.Text = .Fields("Notes")
 			If txtNotes.Text <> "" Then
-				CodeLib.UI.MultiControls.ToggleVisible(txtNotes, splNotes, mmiNotes)
+				CodeLib.UI.MultiControls.ToggleVisible(panNotes, splNotes, mmiNotes)
 			End If
 			' Cleared again in DiagramForm_Closed. It stays True while this window is open.
 			diagram.IsOpen = True
