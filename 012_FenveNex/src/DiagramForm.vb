@@ -440,12 +440,12 @@ Public Class DiagramForm
 		End If
 
 		' The Area and Direction tools act on a selected glob. With none selected they are
-		' disabled and the pointer tool is restored.
+		' disabled, and the pointer tool is restored if one of them was pushed.
 		If globIndex > -1 Then
 			tbbAreaOfTrauma.Enabled = True
 			tbbDirectionOfTrauma.Enabled = True
 		Else
-			If tbbAreaOfTrauma.Pushed Or tbbDirectionOfTrauma.Enabled Then
+			If tbbAreaOfTrauma.Pushed Or tbbDirectionOfTrauma.Pushed Then
 				tbbAreaOfTrauma.Pushed = False
 				tbbDirectionOfTrauma.Pushed = False
 				tbbPointer.Pushed = True
