@@ -243,6 +243,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Export", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiPageSetup_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -250,6 +251,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Page Setup", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiPrintPreview_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -257,6 +259,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Print Preview", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiPrint_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -264,6 +267,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Print", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiCut_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -335,6 +339,7 @@ Public Class DiagramForm
 				Dim DemoDialog As New DemoDialog("Rotate", _
 				System.Reflection.Assembly.GetAssembly(Me.GetType))
 				DemoDialog.ShowDialog()
+				DemoDialog.Dispose()
 				' Tools that only show a demo dialog hand control back to the pointer, so the
 				' toolbar never stays in a state with no handler.
 				e.Button.Pushed = False
@@ -344,6 +349,7 @@ Public Class DiagramForm
 				Dim DemoDialog As New DemoDialog("Direction of Trauma", _
 				System.Reflection.Assembly.GetAssembly(Me.GetType))
 				DemoDialog.ShowDialog()
+				DemoDialog.Dispose()
 				e.Button.Pushed = False
 				tbbPointer.Pushed = True
 				SetDiagramState(DiagramFormDiagramState.Normal)
@@ -351,6 +357,7 @@ Public Class DiagramForm
 				Dim DemoDialog As New DemoDialog("Area of Trauma", _
 				System.Reflection.Assembly.GetAssembly(Me.GetType))
 				DemoDialog.ShowDialog()
+				DemoDialog.Dispose()
 				e.Button.Pushed = False
 				tbbPointer.Pushed = True
 				SetDiagramState(DiagramFormDiagramState.Normal)
@@ -780,6 +787,7 @@ Public Class DiagramForm
 			' The row is replaced at the same index, and only when the dialog returns OK.
 			If .DialogResult = System.Windows.Forms.DialogResult.OK Then _
 			lsvLegend.Items.Item(.Index) = ToListViewItem(.Index, .Layer)
+			.Dispose()
 		End With
 	End Sub
 

@@ -130,21 +130,25 @@ Public Class ImageForm
     Private Sub mmiExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiExport.Click
         Dim demoDialog As New DemoDialog("Export", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mmiPageSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPageSetup.Click
         Dim demoDialog As New DemoDialog("Page Setup", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mmiPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPrintPreview.Click
         Dim demoDialog As New DemoDialog("Print Preview", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mmiPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPrint.Click
         Dim demoDialog As New DemoDialog("Print", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mnuEdit_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit.Popup
@@ -154,16 +158,19 @@ Public Class ImageForm
     Private Sub mmiCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiCut.Click
         Dim demoDialog As New DemoDialog("Cut", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mmiCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiCopy.Click
         Dim demoDialog As New DemoDialog("Copy", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mmiPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiPaste.Click
         Dim demoDialog As New DemoDialog("Paste", System.Reflection.Assembly.GetAssembly(Me.GetType()))
         demoDialog.ShowDialog()
+        demoDialog.Dispose()
     End Sub
 
     Private Sub mmiDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiDelete.Click
@@ -235,18 +242,21 @@ Public Class ImageForm
             ' Pointer.
             Dim demoDialog As New DemoDialog("Rotate", System.Reflection.Assembly.GetAssembly(Me.GetType()))
             demoDialog.ShowDialog()
+            demoDialog.Dispose()
             e.Button.Pushed = False
             tbbPointer.Pushed = True
             SetImageState(ImageFormImageState.Normal)
         ElseIf e.Button Is Me.tbbAreaOfTrauma Then
             Dim demoDialog As New DemoDialog("Area of Trauma", System.Reflection.Assembly.GetAssembly(Me.GetType()))
             demoDialog.ShowDialog()
+            demoDialog.Dispose()
             e.Button.Pushed = False
             tbbPointer.Pushed = True
             SetImageState(ImageFormImageState.Normal)
         ElseIf e.Button Is Me.tbbDirectionOfTrauma Then
             Dim demoDialog As New DemoDialog("Direction of Trauma", System.Reflection.Assembly.GetAssembly(Me.GetType()))
             demoDialog.ShowDialog()
+            demoDialog.Dispose()
             e.Button.Pushed = False
             tbbPointer.Pushed = True
             SetImageState(ImageFormImageState.Normal)
