@@ -776,6 +776,7 @@ Public Class DiagramForm
 	Handles tlbTraumas.GiveFeedback
 		If e.Effect <> DragDropEffects.None Then
 			' The drag cursor is the icon chosen at mouse down.
+			e.UseDefaultCursors = False
 			Cursor.Current = mTraumaIcons(mSelectedTraumaIconIndex).Cursor
 		End If
 	End Sub
