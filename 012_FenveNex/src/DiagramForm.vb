@@ -226,6 +226,7 @@ Public Class DiagramForm
 			DirectCast(picDiagram.PointToClient(New Point(CInt(dropPoint.X - .Width / 2), _
 			CInt(dropPoint.Y - .Height / 2))), Point))
 		End With
+		layerIcon.Dispose()
 	End Sub
 
 	Private Sub tsbCloseNotes_Click(ByVal sender As Object, ByVal e As EventArgs) _
