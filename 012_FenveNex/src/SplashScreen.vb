@@ -31,7 +31,8 @@ Public Class SplashScreen
         ' and indexing (0) throws.
         Dim myCopyrightAttribute As AssemblyCopyrightAttribute = CType(myAssembly.GetCustomAttributes(GetType(AssemblyCopyrightAttribute), False)(0), AssemblyCopyrightAttribute)
 
-        Me.lblVersion.Text = "Version " & Application.ProductVersion.Substring(0, 3)
+        ' Major and minor, however many digits each: "1.10.0+abc" gives "Version 1.10".
+        Me.lblVersion.Text = "Version " & String.Join(".", Application.ProductVersion.Split("."c, "+"c), 0, 2)
         Me.lblCopyright.Text = myCopyrightAttribute.Copyright
 
     End Sub
