@@ -135,7 +135,7 @@ Public Class DiagramForm
 			Me.Text = "Diagram - " & .Name
 			txtNotes.Text = .Fields("Notes")
 			If txtNotes.Text <> "" Then
-				CodeLib.UI.MultiControls.ToggleVisible(txtNotes, splNotes, mmiNotes)
+				CodeLib.UI.MultiControls.ToggleVisible(panNotes, splNotes, mmiNotes)
 			End If
 			' Cleared again in DiagramForm_Closed. It stays True while this window is open.
 			diagram.IsOpen = True
@@ -226,6 +226,7 @@ Public Class DiagramForm
 			DirectCast(picDiagram.PointToClient(New Point(CInt(dropPoint.X - .Width / 2), _
 			CInt(dropPoint.Y - .Height / 2))), Point))
 		End With
+		layerIcon.Dispose()
 	End Sub
 
 	Private Sub tsbCloseNotes_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -243,6 +244,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Export", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiPageSetup_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -250,6 +252,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Page Setup", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiPrintPreview_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -257,6 +260,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Print Preview", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiPrint_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -264,6 +268,7 @@ Public Class DiagramForm
 		Dim DemoDialog As New DemoDialog("Print", System.Reflection.Assembly.GetAssembly _
 		(Me.GetType))
 		DemoDialog.ShowDialog()
+		DemoDialog.Dispose()
 	End Sub
 
 	Private Sub mmiCut_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -335,6 +340,7 @@ Public Class DiagramForm
 				Dim DemoDialog As New DemoDialog("Rotate", _
 				System.Reflection.Assembly.GetAssembly(Me.GetType))
 				DemoDialog.ShowDialog()
+				DemoDialog.Dispose()
 				' Tools that only show a demo dialog hand control back to the pointer, so the
 				' toolbar never stays in a state with no handler.
 				e.Button.Pushed = False
@@ -344,6 +350,7 @@ Public Class DiagramForm
 				Dim DemoDialog As New DemoDialog("Direction of Trauma", _
 				System.Reflection.Assembly.GetAssembly(Me.GetType))
 				DemoDialog.ShowDialog()
+				DemoDialog.Dispose()
 				e.Button.Pushed = False
 				tbbPointer.Pushed = True
 				SetDiagramState(DiagramFormDiagramState.Normal)
@@ -351,6 +358,7 @@ Public Class DiagramForm
 				Dim DemoDialog As New DemoDialog("Area of Trauma", _
 				System.Reflection.Assembly.GetAssembly(Me.GetType))
 				DemoDialog.ShowDialog()
+				DemoDialog.Dispose()
 				e.Button.Pushed = False
 				tbbPointer.Pushed = True
 				SetDiagramState(DiagramFormDiagramState.Normal)
@@ -440,12 +448,12 @@ Public Class DiagramForm
 		End If
 
 		' The Area and Direction tools act on a selected glob. With none selected they are
-		' disabled and the pointer tool is restored.
+		' disabled, and the pointer tool is restored if one of them was pushed.
 		If globIndex > -1 Then
 			tbbAreaOfTrauma.Enabled = True
 			tbbDirectionOfTrauma.Enabled = True
 		Else
-			If tbbAreaOfTrauma.Pushed Or tbbDirectionOfTrauma.Enabled Then
+			If tbbAreaOfTrauma.Pushed Or tbbDirectionOfTrauma.Pushed Then
 				tbbAreaOfTrauma.Pushed = False
 				tbbDirectionOfTrauma.Pushed = False
 				tbbPointer.Pushed = True
@@ -769,6 +777,7 @@ Public Class DiagramForm
 	Handles tlbTraumas.GiveFeedback
 		If e.Effect <> DragDropEffects.None Then
 			' The drag cursor is the icon chosen at mouse down.
+			e.UseDefaultCursors = False
 			Cursor.Current = mTraumaIcons(mSelectedTraumaIconIndex).Cursor
 		End If
 	End Sub
@@ -780,6 +789,7 @@ Public Class DiagramForm
 			' The row is replaced at the same index, and only when the dialog returns OK.
 			If .DialogResult = System.Windows.Forms.DialogResult.OK Then _
 			lsvLegend.Items.Item(.Index) = ToListViewItem(.Index, .Layer)
+			.Dispose()
 		End With
 	End Sub
 
