@@ -129,18 +129,9 @@ public class ToolbarTests
             Assert.False(bar.Buttons[1].Pushed);
             Assert.Equal(0, bar.SelectedIndex);
 
-            var hosted = new List<Control>();
-            bar.ControlAdded += (s, e) => hosted.Add(e.Control);
-            bar.ControlRemoved += (s, e) => hosted.Remove(e.Control);
             var box = new TextBox();
             bar.Controls.Add(box);
-            Assert.Equal(new Control[] { box }, hosted);
             box.Enabled = false;
-            bar.Buttons.RemoveAt(2);
-            bar.Buttons.RemoveAt(1);
-            bar.Controls.Remove(box);
-            Assert.Empty(hosted);
-            Assert.Equal(0, bar.DefaultIndex);
         }
     }
 

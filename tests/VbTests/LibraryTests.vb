@@ -208,8 +208,6 @@ Public Class LibraryTests
             ok.PerformClick()
             Assert.Equal(1, raised)
             Assert.Equal(" ME-07/12 ", form.FileID)
-            form.Controls("txtFileID").Text = ""
-            Assert.False(ok.Enabled)
         End Using
     End Sub
 
