@@ -224,18 +224,16 @@ Public Class BodyMeasurementsForm
             '  paste, and delete menu items IF APPROPRIATE
 
             If CType(ActiveControl, TextBox).SelectionLength > 0 Then
-                ' The textbox has selected text - enable all four
+                ' The textbox has selected text - enable cut, copy and delete
                 mmiCut.Enabled = True
                 mmiCopy.Enabled = True
-                mmiPaste.Enabled = True
                 mmiDelete.Enabled = True
 
             Else
                 ' The textbox has no selected text (i.e. the caret or no
-                '  selection) - disable all four
+                '  selection) - disable cut, copy and delete
                 mmiCut.Enabled = False
                 mmiCopy.Enabled = False
-                mmiPaste.Enabled = False
                 mmiDelete.Enabled = False
 
             End If

@@ -232,14 +232,12 @@ Partial Public Class IdentificationForm
 
             Me.mmiCut.Enabled = True
             Me.mmiCopy.Enabled = True
-            Me.mmiPaste.Enabled = True
             Me.mmiDelete.Enabled = True
 
         Else
 
             Me.mmiCut.Enabled = False
             Me.mmiCopy.Enabled = False
-            Me.mmiPaste.Enabled = False
             Me.mmiDelete.Enabled = False
 
         End If

@@ -268,7 +268,6 @@ Public Class InternalExamForm
             ' Set the edit menu items.
             mmiCut.Enabled = True
             mmiCopy.Enabled = True
-            mmiPaste.Enabled = True
             mmiDelete.Enabled = True
 
         Else
@@ -279,7 +278,6 @@ Public Class InternalExamForm
             ' This branch runs when no control has focus, when the focused control is not exactly
             ' a TextBox (a subclass fails the type test), or when nothing is selected.
             mmiCopy.Enabled = False
-            mmiPaste.Enabled = False
             mmiDelete.Enabled = False
         End If
         ' Paste needs text on the clipboard, not a selection.

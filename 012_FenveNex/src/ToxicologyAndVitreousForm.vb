@@ -157,12 +157,10 @@ Public Class ToxicologyAndVitreousForm
         If Me.ActiveControl.GetType.Equals(GetType(TextBox)) AndAlso CType(Me.ActiveControl, TextBox).SelectionLength > 0 Then
             mmiCut.Enabled = True
             mmiCopy.Enabled = True
-            mmiPaste.Enabled = True
             mmiDelete.Enabled = True
         Else
             mmiCut.Enabled = False
             mmiCopy.Enabled = False
-            mmiPaste.Enabled = False
             mmiDelete.Enabled = False
         End If
         mmiPaste.Enabled = Me.ActiveControl.GetType.Equals(GetType(TextBox)) AndAlso Clipboard.ContainsText()
