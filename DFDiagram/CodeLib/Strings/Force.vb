@@ -71,10 +71,10 @@ Namespace CodeLib.Strings
       ' This code doesn't automatically convert letters to digits (ie. SUP is accepted on the phone).
       ' This code allows exactly one leading minus sign and one period.
 
-      Dim myBooleanA As Boolean = True
-      ' myBooleanA stays True until a digit, period or sign is kept; myBooleanB stays True until a
+      Dim firstDash As Boolean = True
+      ' firstDash stays True until a digit, period or sign is kept; firstDot stays True until a
       ' period is kept.
-      Dim myBooleanB As Boolean = True
+      Dim firstDot As Boolean = True
       Dim myLength As Integer = str.Length
       Dim myStringBuilder As New StringBuilder(myLength)
       Dim myCharacter As Char
@@ -87,24 +87,24 @@ Namespace CodeLib.Strings
         If Char.IsDigit(myCharacter) = True Then
 
           myStringBuilder.Append(myCharacter)
-          myBooleanA = False
+          firstDash = False
 
         Else
 
           ' A period kept before any digit also closes the sign, so ".-5" gives ".5".
-          If myBooleanB = True Then
+          If firstDot = True Then
             If myCharacter = "." Then
               myStringBuilder.Append(".")
-              myBooleanA = False
-              myBooleanB = False
+              firstDash = False
+              firstDot = False
             End If
           End If
 
-          If myBooleanA = True Then
+          If firstDash = True Then
             ' A leading "(" becomes a minus sign, so "(5)" gives "-5".
             If myCharacter = "-" Or myCharacter = "(" Then
               myStringBuilder.Append("-")
-              myBooleanA = False
+              firstDash = False
             End If
           End If
 
