@@ -120,10 +120,10 @@ Imports DFDiagram.CodeLib.Strings
   Public Overloads Function Clone() As DFDiagramList
 
     Dim myNewCollection As New DFDiagramList
-    Dim myImageB As DFDiagram
+    Dim myDiagram As DFDiagram
 
-    For Each myImageB In Me
-      myNewCollection.Add(myImageB.Clone)
+    For Each myDiagram In Me
+      myNewCollection.Add(myDiagram.Clone)
     Next
 
     Return myNewCollection
