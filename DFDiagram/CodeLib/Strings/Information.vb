@@ -43,7 +43,7 @@ Namespace CodeLib.Strings
       ' Integer's range throws and gives False.
       Try
         ' Try to convert an expression to a data type 
-        Dim myLong As Integer = CInt(str)
+        Dim myInteger As Integer = CInt(str)
       Catch e As Exception
         Return False
       End Try
