@@ -218,7 +218,7 @@ Imports DFDiagram.CodeLib.Strings
     Dim myBitmaps(0) As Bitmap
 
     myBitmaps(0) = Me.Diagram.ToBitmap(graphics)
-    Return DirectCast(myBitmaps, Array)
+    Return myBitmaps
   End Function
 #End Region
 

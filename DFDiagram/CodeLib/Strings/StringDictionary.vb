@@ -140,7 +140,7 @@ Namespace CodeLib.Strings
         ' unchanged.
         myNewCollection.Add(CStr(myCurrentEntry.Key), CStr(myCurrentEntry.Value))
       Next
-      Return CType(myNewCollection, CaseInsensitiveStringDictionary)
+      Return myNewCollection
     End Function
 
     Protected Overrides Function CloneForInterface() As Object
