@@ -97,7 +97,7 @@ Public Class GlobList
 
 	'Copies to an array.
 	Public Overloads Sub CopyTo(ByRef array As System.Array, ByVal index As Integer)
-		DirectCast(List, System.Collections.ICollection).CopyTo(array, index)
+		List.CopyTo(array, index)
 	End Sub
 
 	'Returns the index of a value in the collection, or -1 if not found.

@@ -282,7 +282,7 @@ End Class
         Dim g As Integer
         Dim lyr As Layer
         For i = Count - 1 To 0 Step -1
-            lyr = MyClass.Item(i)
+            lyr = Item(i)
             g = lyr.GetGlobIndexAtPoint(point)
             ' Any glob index of zero or more counts as a hit.
             If g > -1 Then Return New ReadOnlyDoubleIndex(i, g)
