@@ -93,8 +93,8 @@ Public Class LayeredImagePictureBox
     ''' boxes are 7x7, just outside the element. For example, location (10,20) and width 31 put box
     ''' 1 at x = 10 + (31-7)/2 = 22, y = 13.
     ''' </summary>
-    Private Sub SetSelectionBoxes(ByVal indicies As LayeredImage.DoubleIndex)
-        If indicies.globIndex > -1 Then
+    Private Sub SetSelectionBoxes(ByVal indices As LayeredImage.DoubleIndex)
+        If indices.globIndex > -1 Then
             ' Assumes SelectedGlob is set whenever globIndex is above -1.
             Dim g As LayeredImage.Glob = mLayeredImage.SelectedGlob
             Dim size As New Size(7, 7)
@@ -107,7 +107,8 @@ Public Class LayeredImagePictureBox
             mSelectionBoxes(5) = New Rectangle(New Point(g.Location.X + (g.Size.Width - 7) / 2, g.Location.Y + g.Size.Height), size)
             mSelectionBoxes(6) = New Rectangle(New Point(g.Location.X - 7, g.Location.Y + g.Size.Height), size)
             mSelectionBoxes(7) = New Rectangle(New Point(g.Location.X - 7, g.Location.Y + (g.Size.Height - 7) / 2), size)
-        Else : mSelectionBoxes = New Rectangle(7) {}
+        Else
+            mSelectionBoxes = New Rectangle(7) {}
         End If
     End Sub
 
