@@ -17,7 +17,7 @@ namespace Toolbars
         private ButtonClickEventHandler ButtonClickEvent;
 
         // Public Field ButtonClick Is ButtonClickEvent
-        public event ButtonClickEventHandler ButtonClick {
+        public new event ButtonClickEventHandler ButtonClick {
             add { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Combine(ButtonClickEvent, value); }
             remove { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Remove(ButtonClickEvent, value); }
         }
