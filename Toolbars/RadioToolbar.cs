@@ -16,7 +16,6 @@ namespace Toolbars
         public delegate void ButtonClickEventHandler(object sender, ToolBarButtonClickEventArgs e);
         private ButtonClickEventHandler ButtonClickEvent;
 
-        // Public Field ButtonClick Is ButtonClickEvent
         public new event ButtonClickEventHandler ButtonClick {
             add { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Combine(ButtonClickEvent, value); }
             remove { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Remove(ButtonClickEvent, value); }
