@@ -68,7 +68,7 @@ namespace Toolbars
             {
                 // Out of range values are ignored without error. On an empty toolbar no value is
                 // accepted, so the default stays -1.
-                if (value > -1 & value < Buttons.Count) {
+                if (value > -1 && value < Buttons.Count) {
                     mDefaultIndex = value;
                 }
             }
