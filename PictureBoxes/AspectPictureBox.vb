@@ -2,7 +2,7 @@ Imports System.Windows.Forms.Control
 
 Public Class AspectPictureBox
 
-    Public Event Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Shadows Event Click(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event SizeModeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event ZoomableChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 

@@ -1,6 +1,6 @@
 Public Class ThreeStateButton
 
-    Public Event Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Shadows Event Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
     Public Sub New()
         MyBase.New()
