@@ -186,7 +186,7 @@ Public Class AspectPictureBox
             Return picImage.BackColor
         End Get
         Set(ByVal Value As Color)
-            picimage.BackColor = Value
+            picImage.BackColor = Value
         End Set
     End Property
 
