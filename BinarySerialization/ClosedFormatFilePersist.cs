@@ -159,7 +159,7 @@ namespace BinarySerialization
         SetFileName(fileName);
         SetIsDirty(false);
         SetIsNew(false);
-        return default(System.Exception);
+        return null;
       }
       catch (System.Exception ex)
       {

@@ -131,7 +131,7 @@ namespace BinarySerialization
       SetIsDirty(false);
       SetState(IOpenFormatFilePersist.FileStates.Open);
 
-      return default(object);
+      return null;
     }
 
     public bool ToFile(object obj)
