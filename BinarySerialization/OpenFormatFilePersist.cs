@@ -118,7 +118,6 @@ namespace BinarySerialization
         mFileStream.Close();
         SetState(IOpenFormatFilePersist.FileStates.NoFile);
       }
-      BinaryFormatter f = new BinaryFormatter();
 
       // Open the new file given.
 
