@@ -122,7 +122,6 @@ Partial Public Class DataIconList
     End Sub
 
     Public Function FromFile(ByVal fileName As String) As Exception Implements Binary.IClosedFormatFilePersist.FromFile
-        Dim t As System.Type = Me.GetType
         Dim o As Object = mPersist.FromFile(fileName)
         Dim l As IList
         Dim obj As Object

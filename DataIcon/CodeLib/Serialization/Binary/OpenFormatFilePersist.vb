@@ -77,7 +77,6 @@ Public Class OpenFormatFilePersist
             SetState(IOpenFormatFilePersist.FileStates.NoFile)
         End If
 
-        Dim bf As New BinaryFormatter
         mFileStream = New FileStream(fileName, FileMode.Open)
         mFileStream.Flush()
 
