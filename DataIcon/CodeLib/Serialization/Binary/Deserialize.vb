@@ -36,7 +36,7 @@ NotInheritable Class Deserialize
         Dim obj As Object
         bf.Binder = New Binder
         Try
-            obj = CType(bf.Deserialize(fs), Object)
+            obj = bf.Deserialize(fs)
             fs.Flush()
         Finally
             fs.Close()
