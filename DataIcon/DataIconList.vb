@@ -150,9 +150,9 @@ Partial Public Class DataIconList
         Return mPersist.ToFile(fileName, CloneForInterface())
     End Function
 
-    Protected Function Dirty()
+    Protected Sub Dirty()
         mPersist.Dirty()
-    End Function
+    End Sub
 
     Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
         If Not mSuspendDirty Then
