@@ -13,10 +13,10 @@ Public Class NewReportDialog
     Private mReportSeed As DFReportSeed
 #End Region
 #Region " Constructor "
-    Public Sub New(ByVal ReportSeeds As DFReportSeedList)
+    Public Sub New(ByVal reportSeeds As DFReportSeedList)
         MyBase.New()
         InitializeComponent()
-        mReportSeeds = ReportSeeds
+        mReportSeeds = reportSeeds
         InitControls()
         LoadReportSeeds()
         ' At least one category is required here, otherwise TabPages(0) throws.
