@@ -127,7 +127,7 @@ Public Class NewDiagramDialog
     Protected Overrides Sub OnOkClick()
         ' OK is enabled only while a list has a selection, so SelectedItems(0) exists here.
         Dim index As Int32 = CType(tacCategories.SelectedTab.Controls(0), ListView).SelectedItems(0).ImageIndex
-        mDiagramSeed = (mDiagramSeeds(index)).Clone
+        mDiagramSeed = mDiagramSeeds(index).Clone
 
         RaiseSelectionOK()
     End Sub

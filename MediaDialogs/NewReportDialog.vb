@@ -123,7 +123,7 @@ Public Class NewReportDialog
     Protected Overrides Sub OnOkClick()
         ' OK is enabled only while a list has a selection, so SelectedItems(0) exists here.
         Dim index As Int32 = CType(tacCategories.SelectedTab.Controls(0), ListView).SelectedItems(0).ImageIndex
-        mReportSeed = (mReportSeeds(index)).Clone
+        mReportSeed = mReportSeeds(index).Clone
         RaiseSelectionOK()
     End Sub
 End Class
