@@ -118,7 +118,6 @@ namespace BinarySerialization
         mFileStream.Close();
         SetState(IOpenFormatFilePersist.FileStates.NoFile);
       }
-      BinaryFormatter f = new BinaryFormatter();
 
       // Open the new file given.
 
@@ -131,7 +130,7 @@ namespace BinarySerialization
       SetIsDirty(false);
       SetState(IOpenFormatFilePersist.FileStates.Open);
 
-      return default(object);
+      return null;
     }
 
     public bool ToFile(object obj)

@@ -122,7 +122,6 @@ Partial Public Class DataIconList
     End Sub
 
     Public Function FromFile(ByVal fileName As String) As Exception Implements Binary.IClosedFormatFilePersist.FromFile
-        Dim t As System.Type = Me.GetType
         Dim o As Object = mPersist.FromFile(fileName)
         Dim l As IList
         Dim obj As Object
@@ -151,9 +150,9 @@ Partial Public Class DataIconList
         Return mPersist.ToFile(fileName, CloneForInterface())
     End Function
 
-    Protected Function Dirty()
+    Protected Sub Dirty()
         mPersist.Dirty()
-    End Function
+    End Sub
 
     Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
         If Not mSuspendDirty Then

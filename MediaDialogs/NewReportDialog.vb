@@ -13,10 +13,10 @@ Public Class NewReportDialog
     Private mReportSeed As DFReportSeed
 #End Region
 #Region " Constructor "
-    Public Sub New(ByVal ReportSeeds As DFReportSeedList)
+    Public Sub New(ByVal reportSeeds As DFReportSeedList)
         MyBase.New()
         InitializeComponent()
-        mReportSeeds = ReportSeeds
+        mReportSeeds = reportSeeds
         InitControls()
         LoadReportSeeds()
         ' At least one category is required here, otherwise TabPages(0) throws.
@@ -123,7 +123,7 @@ Public Class NewReportDialog
     Protected Overrides Sub OnOkClick()
         ' OK is enabled only while a list has a selection, so SelectedItems(0) exists here.
         Dim index As Int32 = CType(tacCategories.SelectedTab.Controls(0), ListView).SelectedItems(0).ImageIndex
-        mReportSeed = (mReportSeeds(index)).Clone
+        mReportSeed = mReportSeeds(index).Clone
         RaiseSelectionOK()
     End Sub
 End Class

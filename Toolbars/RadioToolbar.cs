@@ -16,8 +16,7 @@ namespace Toolbars
         public delegate void ButtonClickEventHandler(object sender, ToolBarButtonClickEventArgs e);
         private ButtonClickEventHandler ButtonClickEvent;
 
-        // Public Field ButtonClick Is ButtonClickEvent
-        public event ButtonClickEventHandler ButtonClick {
+        public new event ButtonClickEventHandler ButtonClick {
             add { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Combine(ButtonClickEvent, value); }
             remove { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Remove(ButtonClickEvent, value); }
         }
@@ -69,7 +68,7 @@ namespace Toolbars
             {
                 // Out of range values are ignored without error. On an empty toolbar no value is
                 // accepted, so the default stays -1.
-                if (value > -1 & value < Buttons.Count) {
+                if (value > -1 && value < Buttons.Count) {
                     mDefaultIndex = value;
                 }
             }
