@@ -1,4 +1,0 @@
-Partial Public Class IdentificationForm
-    Inherits System.Windows.Forms.Form
-
-End Class
