@@ -103,7 +103,7 @@ Partial Public Class IdentificationForm
 
 #Region "Event Handlers"
 
-    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub IdentificationForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         ' This pairs with the IsOpen = True set in the constructor.
         Me.DFReport.IsOpen = False

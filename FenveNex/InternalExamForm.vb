@@ -116,9 +116,9 @@ Public Class InternalExamForm
         MultiControls.ToggleVisible(panNotes, splNotes, mmiNotes, False)
     End Sub
 
-    ' BodyMeasurements Form
+    ' InternalExam Form
 
-    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub InternalExamForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' Set IsOpen.
         Me.DFReport.IsOpen = False
         Me.mDFReport = Nothing

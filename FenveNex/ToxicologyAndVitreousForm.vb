@@ -81,7 +81,7 @@ Public Class ToxicologyAndVitreousForm
     End Sub
 
 
-    Private Sub BodyMeasurementsForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub ToxicologyAndVitreousForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Me.DFReport.IsOpen = False
         Me.mDFReport = Nothing
     End Sub
