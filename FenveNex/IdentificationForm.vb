@@ -82,7 +82,7 @@ Partial Public Class IdentificationForm
 #Region "Public Methods & Functions"
 
     ''' <summary>
-    ''' This is the report passed to the constructor; the shown code never reassigns it.
+    ''' This is the report passed to the constructor; the Closed handler sets it back to Nothing.
     ''' </summary>
     Public ReadOnly Property DFReport() As DFReport.DFReport
         Get
