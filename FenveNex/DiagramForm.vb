@@ -203,7 +203,7 @@ Public Class DiagramForm
 			Dim tbb As New ToolBarButton
 			With tbb
 				.ImageIndex = index
-				.ToolTipText = CStr(mTraumaIcons(index).Name)
+				.ToolTipText = mTraumaIcons(index).Name
 			End With
 			tlbTraumas.Buttons.Add(tbb)
 			index += 1
@@ -222,9 +222,9 @@ Public Class DiagramForm
 		With layerIcon
 			' The 24x24 icon is centred on dropPoint. For example, a drop at (100,100) puts
 			' the top-left at (88,88) before PointToClient converts it.
-			Me.DFDiagram.Diagram.Layers.Add(CStr(""), CStr(value.Name), CType(.ToBitmap, Bitmap), _
-			DirectCast(picDiagram.PointToClient(New Point(CInt(dropPoint.X - .Width / 2), _
-			CInt(dropPoint.Y - .Height / 2))), Point))
+			Me.DFDiagram.Diagram.Layers.Add("", value.Name, .ToBitmap, _
+			picDiagram.PointToClient(New Point(CInt(dropPoint.X - .Width / 2), _
+			CInt(dropPoint.Y - .Height / 2))))
 		End With
 		layerIcon.Dispose()
 	End Sub
@@ -618,9 +618,9 @@ Public Class DiagramForm
 		Dim glob As LayeredImage.Glob = CType(e.Data.GetData("MoveGlob"), LayeredImage.Glob)
 		With glob
 			Dim newLocation As Point = _
-			DirectCast(picDiagram.PointToClient _
+			picDiagram.PointToClient _
 			(New Point((CInt(e.X - .Size.Width / 2)), _
-			(CInt(e.Y - .Size.Height / 2)))), Point)
+			(CInt(e.Y - .Size.Height / 2))))
 			.Resize(newLocation, glob.Size)
 		End With
 		mDragRectangle = Rectangle.Empty
@@ -633,8 +633,8 @@ Public Class DiagramForm
 		' DragEventArgs gives screen coordinates, so they are converted to picture coordinates
 		' before being compared with the glob.
 		Dim mousePoint As Point = _
-		DirectCast(picDiagram.PointToClient _
-		(New Point(e.X, e.Y)), Point)
+		picDiagram.PointToClient _
+		(New Point(e.X, e.Y))
 		With glob
 			Select Case mResizeState
 				Case ResizeState.NW
