@@ -112,13 +112,13 @@ Public Class DiagramForm
 		End With
 	End Sub
 
-	Private Sub mDFDiagram_Activated(ByVal sender As Object, ByVal e As EventArgs) _
+	Private Sub mDFDiagram_Activating(ByVal sender As Object, ByVal e As EventArgs) _
 	Handles mDFDiagram.Activating
 		If WindowState = FormWindowState.Minimized Then WindowState = FormWindowState.Normal
 		Activate()
 	End Sub
 
-	Private Sub mDFDiagram_Removing(ByVal sender As Object, ByVal e As EventArgs) _
+	Private Sub mDFDiagram_Deleting(ByVal sender As Object, ByVal e As EventArgs) _
 	Handles mDFDiagram.Deleting
 		Close()
 	End Sub
