@@ -496,27 +496,27 @@ Public Class DiagramForm
 	Handles picDiagram.MouseDown
 		If mDiagramState = DiagramFormDiagramState.DirectionOfTrauma Then
 			Const iconSize As Integer = 24
-			Dim bmpArrowic24 As Bitmap = New Drawing.Icon(mToolBoxIcons(4).Icon, iconSize, iconSize).ToBitmap()
-			Dim fPointArrow As Point = _
-			New Point(CInt(e.X - bmpArrowic24.Width / 2), _
-			CInt(e.Y - bmpArrowic24.Height / 2))
+			Dim iconBitmap As Bitmap = New Drawing.Icon(mToolBoxIcons(4).Icon, iconSize, iconSize).ToBitmap()
+			Dim iconLocation As Point = _
+			New Point(CInt(e.X - iconBitmap.Width / 2), _
+			CInt(e.Y - iconBitmap.Height / 2))
 			With Me.DFDiagram.Diagram
 				' Slot 1 of the selected layer's globs is replaced by a 24x24 arrow centred on
 				' the click. This assumes a selected layer, which the enabling in
 				' ChangeStateSelectedIndices provides.
-				.SelectedLayer.Globs(1) = New LayeredImage.Glob(bmpArrowic24, fPointArrow)
+				.SelectedLayer.Globs(1) = New LayeredImage.Glob(iconBitmap, iconLocation)
 			End With
 			tbbDirectionOfTrauma.Enabled = False
 			tbbDirectionOfTrauma.Pushed = False
 			tbbPointer.Pushed = True
 		ElseIf mDiagramState = DiagramFormDiagramState.AreaOfTrauma Then
 			Const iconSize As Integer = 24
-			Dim bmpArrowic24 As Bitmap = New Drawing.Icon(mToolBoxIcons(5).Icon, iconSize, iconSize).ToBitmap()
-			Dim fPointArrow As Point = _
-			New Point(CInt(e.X - bmpArrowic24.Width / 2), _
-			CInt(e.Y - bmpArrowic24.Height / 2))
+			Dim iconBitmap As Bitmap = New Drawing.Icon(mToolBoxIcons(5).Icon, iconSize, iconSize).ToBitmap()
+			Dim iconLocation As Point = _
+			New Point(CInt(e.X - iconBitmap.Width / 2), _
+			CInt(e.Y - iconBitmap.Height / 2))
 			With Me.DFDiagram.Diagram
-				.SelectedLayer.Globs(1) = New LayeredImage.Glob(bmpArrowic24, fPointArrow)
+				.SelectedLayer.Globs(1) = New LayeredImage.Glob(iconBitmap, iconLocation)
 			End With
 			tbbDirectionOfTrauma.Enabled = False
 			tbbDirectionOfTrauma.Pushed = False
