@@ -87,11 +87,11 @@ Public Class ImageForm
     Private Sub InitToolbars()
         'Toolbox
         Dim toolBoxIcon As DataIcon.DataIcon
-        Dim imageFormPath As String = GetDirectory(System.Reflection.Assembly.GetAssembly(Me.GetType()).Location)
+        Dim assemblyDirectory As String = GetDirectory(System.Reflection.Assembly.GetAssembly(Me.GetType()).Location)
 
         ' The icon order in this file must match the toolbox ImageIndex values 0 to 5.
         ' SetImageState also takes cursors from items 1 and 2.
-        mToolBoxIcons.FromFile(imageFormPath & mToolboxIconsPath)
+        mToolBoxIcons.FromFile(assemblyDirectory & mToolboxIconsPath)
 
         For Each toolBoxIcon In mToolBoxIcons
             imlToolbox.Images.Add(toolBoxIcon.Icon)
