@@ -26,7 +26,7 @@ Public Class DemoDialog
 
     End Sub
 
-    Private Sub lblGalraVan_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGalraVan.LinkClicked
+    Private Sub lnkGalraVan_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGalraVan.LinkClicked
         Process.Start(CStr(e.Link.LinkData))
     End Sub
 End Class
