@@ -20,18 +20,18 @@ Friend NotInheritable Class Format
         orderOfMagnitude = LegendNotationOrderOfMagnitude(index)
         downSample = index
         Do While orderOfMagnitude >= 0
-            increment = CInt(Math.Pow(26.0, CType(orderOfMagnitude, Double)))
+            increment = CInt(Math.Pow(26.0, orderOfMagnitude))
             ' The places below this one hold at least 26 + ... + 26^(orderOfMagnitude - 1) (an "A"
             ' in each), so that much is kept back from this letter: 1377 gives "AZZ", not "B@Z".
             lowest = (increment - 26) \ 25
             If orderOfMagnitude = 0 Then
-                notation += Chr(CType(downSample \ increment + CType(Asc("A"c), Integer), Integer))
+                notation += Chr(downSample \ increment + Asc("A"c))
             Else
                 ' Leading letters count from 1 ("@" is one below "A") and the last letter from 0,
                 ' so 26 splits into 1 and 0 for "AA".
-                notation += Chr(CType((downSample - lowest) \ increment + CType(Asc("@"c), Integer), Integer))
+                notation += Chr((downSample - lowest) \ increment + Asc("@"c))
             End If
-            downSample = CInt((downSample - lowest) Mod increment) + lowest
+            downSample = (downSample - lowest) Mod increment + lowest
             orderOfMagnitude -= 1
         Loop
         Return notation
@@ -45,7 +45,7 @@ Friend NotInheritable Class Format
         If value < 26 Then Return 0
         ' 26 + 26^2 is 702, the first index that needs three letters, so 26 to 701 return 1;
         ' 26 + 26^2 + 26^3 is 18278, the first that needs four.
-        While value >= (Math.Pow(26.0, CType(orderOfMagnitude + 2, Double)) - 26.0) / 25.0
+        While value >= (Math.Pow(26.0, orderOfMagnitude + 2) - 26.0) / 25.0
             orderOfMagnitude += 1
         End While
         Return orderOfMagnitude
