@@ -33,10 +33,8 @@ Friend NotInheritable Class FileInformation
     End Function
 
     Friend Shared Function GetFileTitle(ByVal fileInfo As System.IO.FileInfo) As String
-        Dim fileTitle As String
         ' Extension includes the dot, so "b.jpg" minus ".jpg" leaves "b".
-        fileTitle = fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
-        Return fileTitle
+        Return fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
     End Function
 
     Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
