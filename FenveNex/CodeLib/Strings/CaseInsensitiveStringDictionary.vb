@@ -45,17 +45,15 @@ Namespace CodeLib.Strings
 
         ''' <summary>Creates a copy of the dictionary.</summary>
         Public Shadows Function Clone() As CaseInsensitiveStringDictionary
-            ' Declared as StringDictionary, yet Add dispatches to this class's override; the keys
-            ' are already upper-case.
-            Dim copy As StringDictionary = New CaseInsensitiveStringDictionary
+            ' Add is this class's override; the keys are already upper-case.
+            Dim copy As New CaseInsensitiveStringDictionary
             Dim entry As DictionaryEntry
             Dim enumerator As IDictionaryEnumerator = GetEnumerator()
             While enumerator.MoveNext()
                 entry = CType(enumerator.Current, DictionaryEntry)
                 copy.Add(CStr(entry.Key), CStr(entry.Value))
             End While
-            ' Cannot fail, since copy was created as CaseInsensitiveStringDictionary.
-            Return CType(copy, CaseInsensitiveStringDictionary)
+            Return copy
         End Function
 
         ''' <summary>
