@@ -317,5 +317,3 @@ Public Class Main
 #End Region
 
 End Class
-
-'FenveNex

@@ -23,5 +23,3 @@ Namespace CodeLib.Reflection
 
 	End Class
 End Namespace
-
-' FenveNex.CodeLib.Reflection
