@@ -79,28 +79,28 @@ Namespace CodeLib.Strings
             Dim allowSign As Boolean = True
             ' Cleared by the first point, so "1.2.3" gives "1.23".
             Dim allowDec As Boolean = True
-            Dim array As New System.Text.StringBuilder(str.Length)
+            Dim chars As New System.Text.StringBuilder(str.Length)
 
             For intChar = 0 To str.Length - 1
                 currentChar = str.Chars(intChar)
                 If Char.IsDigit(currentChar) Then
-                    array.Append(currentChar)
+                    chars.Append(currentChar)
                     allowSign = False
                 ElseIf allowDec AndAlso (currentChar.ToString = ".") Then
-                    array.Append(".")
+                    chars.Append(".")
                     allowSign = False
                     allowDec = False
                 ElseIf allowSign Then
                     ' An opening parenthesis also counts as a minus sign, so "(12.3.4)" gives
                     ' "-12.34"; later signs and the closing parenthesis are dropped.
                     If currentChar.ToString() = "-" OrElse currentChar.ToString() = "(" Then
-                        array.Append("-")
+                        chars.Append("-")
                         allowSign = False
                     End If
                 End If
             Next
 
-            Return array.ToString()
+            Return chars.ToString()
 
         End Function
 
