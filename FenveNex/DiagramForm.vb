@@ -112,13 +112,13 @@ Public Class DiagramForm
 		End With
 	End Sub
 
-	Private Sub mDFDiagram_Activated(ByVal sender As Object, ByVal e As EventArgs) _
+	Private Sub mDFDiagram_Activating(ByVal sender As Object, ByVal e As EventArgs) _
 	Handles mDFDiagram.Activating
 		If WindowState = FormWindowState.Minimized Then WindowState = FormWindowState.Normal
 		Activate()
 	End Sub
 
-	Private Sub mDFDiagram_Removing(ByVal sender As Object, ByVal e As EventArgs) _
+	Private Sub mDFDiagram_Deleting(ByVal sender As Object, ByVal e As EventArgs) _
 	Handles mDFDiagram.Deleting
 		Close()
 	End Sub
@@ -203,7 +203,7 @@ Public Class DiagramForm
 			Dim tbb As New ToolBarButton
 			With tbb
 				.ImageIndex = index
-				.ToolTipText = CStr(mTraumaIcons(index).Name)
+				.ToolTipText = mTraumaIcons(index).Name
 			End With
 			tlbTraumas.Buttons.Add(tbb)
 			index += 1
@@ -222,9 +222,9 @@ Public Class DiagramForm
 		With layerIcon
 			' The 24x24 icon is centred on dropPoint. For example, a drop at (100,100) puts
 			' the top-left at (88,88) before PointToClient converts it.
-			Me.DFDiagram.Diagram.Layers.Add(CStr(""), CStr(value.Name), CType(.ToBitmap, Bitmap), _
-			DirectCast(picDiagram.PointToClient(New Point(CInt(dropPoint.X - .Width / 2), _
-			CInt(dropPoint.Y - .Height / 2))), Point))
+			Me.DFDiagram.Diagram.Layers.Add("", value.Name, .ToBitmap, _
+			picDiagram.PointToClient(New Point(CInt(dropPoint.X - .Width / 2), _
+			CInt(dropPoint.Y - .Height / 2))))
 		End With
 		layerIcon.Dispose()
 	End Sub
@@ -496,27 +496,27 @@ Public Class DiagramForm
 	Handles picDiagram.MouseDown
 		If mDiagramState = DiagramFormDiagramState.DirectionOfTrauma Then
 			Const iconSize As Integer = 24
-			Dim bmpArrowic24 As Bitmap = New Drawing.Icon(mToolBoxIcons(4).Icon, iconSize, iconSize).ToBitmap()
-			Dim fPointArrow As Point = _
-			New Point(CInt(e.X - bmpArrowic24.Width / 2), _
-			CInt(e.Y - bmpArrowic24.Height / 2))
+			Dim iconBitmap As Bitmap = New Drawing.Icon(mToolBoxIcons(4).Icon, iconSize, iconSize).ToBitmap()
+			Dim iconLocation As Point = _
+			New Point(CInt(e.X - iconBitmap.Width / 2), _
+			CInt(e.Y - iconBitmap.Height / 2))
 			With Me.DFDiagram.Diagram
 				' Slot 1 of the selected layer's globs is replaced by a 24x24 arrow centred on
 				' the click. This assumes a selected layer, which the enabling in
 				' ChangeStateSelectedIndices provides.
-				.SelectedLayer.Globs(1) = New LayeredImage.Glob(bmpArrowic24, fPointArrow)
+				.SelectedLayer.Globs(1) = New LayeredImage.Glob(iconBitmap, iconLocation)
 			End With
 			tbbDirectionOfTrauma.Enabled = False
 			tbbDirectionOfTrauma.Pushed = False
 			tbbPointer.Pushed = True
 		ElseIf mDiagramState = DiagramFormDiagramState.AreaOfTrauma Then
 			Const iconSize As Integer = 24
-			Dim bmpArrowic24 As Bitmap = New Drawing.Icon(mToolBoxIcons(5).Icon, iconSize, iconSize).ToBitmap()
-			Dim fPointArrow As Point = _
-			New Point(CInt(e.X - bmpArrowic24.Width / 2), _
-			CInt(e.Y - bmpArrowic24.Height / 2))
+			Dim iconBitmap As Bitmap = New Drawing.Icon(mToolBoxIcons(5).Icon, iconSize, iconSize).ToBitmap()
+			Dim iconLocation As Point = _
+			New Point(CInt(e.X - iconBitmap.Width / 2), _
+			CInt(e.Y - iconBitmap.Height / 2))
 			With Me.DFDiagram.Diagram
-				.SelectedLayer.Globs(1) = New LayeredImage.Glob(bmpArrowic24, fPointArrow)
+				.SelectedLayer.Globs(1) = New LayeredImage.Glob(iconBitmap, iconLocation)
 			End With
 			tbbDirectionOfTrauma.Enabled = False
 			tbbDirectionOfTrauma.Pushed = False
@@ -618,9 +618,9 @@ Public Class DiagramForm
 		Dim glob As LayeredImage.Glob = CType(e.Data.GetData("MoveGlob"), LayeredImage.Glob)
 		With glob
 			Dim newLocation As Point = _
-			DirectCast(picDiagram.PointToClient _
+			picDiagram.PointToClient _
 			(New Point((CInt(e.X - .Size.Width / 2)), _
-			(CInt(e.Y - .Size.Height / 2)))), Point)
+			(CInt(e.Y - .Size.Height / 2))))
 			.Resize(newLocation, glob.Size)
 		End With
 		mDragRectangle = Rectangle.Empty
@@ -633,8 +633,8 @@ Public Class DiagramForm
 		' DragEventArgs gives screen coordinates, so they are converted to picture coordinates
 		' before being compared with the glob.
 		Dim mousePoint As Point = _
-		DirectCast(picDiagram.PointToClient _
-		(New Point(e.X, e.Y)), Point)
+		picDiagram.PointToClient _
+		(New Point(e.X, e.Y))
 		With glob
 			Select Case mResizeState
 				Case ResizeState.NW
