@@ -1,4 +1,4 @@
-<Serializable()> Partial Public MustInherit Class MediaListBase : Inherits CollectionBase : Implements ICloneable
+<Serializable()> Public MustInherit Class MediaListBase : Inherits CollectionBase : Implements ICloneable
 #Region "Events"
   ''' <summary>
   ''' Item events are forwarded with the list as sender and the item's current index. Dirtied is
@@ -143,11 +143,23 @@
     RaiseEvent Dirtied(Me, New EventArgs)
   End Sub
 #End Region
+
+#Region "Clone"
+  ''' <summary>
+  ''' ICloneable.Clone goes through this, so each list returns its own typed copy.
+  ''' </summary>
+  Protected MustOverride Function CloneForInterface() As Object
+  Private Function ICloneable_Clone() As Object Implements ICloneable.Clone
+    Return CloneForInterface()
+  End Function
+#End Region
 End Class
 
 '
 #Region "MediaListItemEventArgs"
-Partial Public Class MediaListItemEventArgs
+Public Class MediaListItemEventArgs
+  Inherits EventArgs
+  Public ReadOnly Value As MediaBase
   ''' <summary>
   ''' The position when the event was raised. It can be stale after later inserts or removals.
   ''' </summary>
