@@ -103,7 +103,7 @@ Namespace CodeLib.Strings
         ' Stored keys are already upper-cased.
         temp.Add(CStr(current.Key), CStr(current.Value))
       End While
-      Return CType(temp, CaseInsensitiveStringDictionary)
+      Return temp
     End Function
     Protected Overrides Function CloneForInterface() As Object
       Return Clone()
