@@ -2,7 +2,6 @@ Imports System.Drawing
 Imports MediaBases.CodeLib.Strings
 
 Imports MediaBases
-Imports MediaBases.SourceDirectoryDescriptors
 
 ''' <summary>
 ''' Typed list of DFReport entries. Each entry is subscribed to its FormNameChanged event while in
