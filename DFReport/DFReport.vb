@@ -135,7 +135,7 @@ Imports MediaBases
     ' Description:  Returns no bitmaps for this item
     '-------------------------------------------------------------------------------
     Public Overrides Function ToBitmaps(ByVal graphics As Graphics) As System.Array
-
+        Return Nothing
     End Function
 
 #End Region
