@@ -33,9 +33,7 @@ Imports MediaBases
     Public Sub New(ByVal name As String, _
                     ByVal formName As String)
         MyBase.New(name)
-        ' VB names are case-insensitive and the parameter shadows the property. The right-hand
-        ' FormName is therefore the formName argument.
-        Me.FormName = FormName
+        Me.FormName = formName
     End Sub
 
     '-------------------------------------------------------------------------------
@@ -93,10 +91,8 @@ Imports MediaBases
                     ByVal icon As Icon, _
                     ByVal fields As CaseInsensitiveStringDictionary, _
                     ByVal inPresentation As Boolean, _
-                    ByVal formname As String)
+                    ByVal formName As String)
         MyBase.New(name, category, icon, fields, inPresentation)
-        ' The right-hand formName is the formname parameter, not the property, for the same
-        ' case-insensitive reason.
         Me.FormName = formName
     End Sub
 
