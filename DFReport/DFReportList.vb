@@ -34,7 +34,7 @@ Imports MediaBases
             ' Compares by reference. Assigning the instance already at this index changes nothing
             ' and raises no Dirtied notification. An equal but separate instance still replaces
             ' it.
-            If (Not (item(index) Is value)) Then
+            If Item(index) IsNot Value Then
                 List(index) = Value
                 RaiseDirtied()
             End If
@@ -137,7 +137,7 @@ Imports MediaBases
     ' Modification history:
     '------------------------------------------------------------------------------
     Public Function Contains(ByVal value As DFReport) As Boolean
-        Return list.Contains(value)
+        Return List.Contains(value)
     End Function
 
     '------------------------------------------------------------------------------
@@ -149,7 +149,7 @@ Imports MediaBases
     ' Modification history:
     '------------------------------------------------------------------------------
     Public Sub CopyTo(ByRef array As Array, ByVal index As Integer)
-        CType(list, ICollection).CopyTo(array, index)
+        List.CopyTo(array, index)
     End Sub
 
     '------------------------------------------------------------------------------
