@@ -9,15 +9,6 @@ Imports MediaBases
 ''' </summary>
 <Serializable()> Public Class DFReportList : Inherits MediaListBase
 
-#Region " Class Members "
-
-#Region " Declarations "
-
-
-#End Region
-
-#End Region
-
 #Region " Properties "
 
     '------------------------------------------------------------------------------
@@ -156,7 +147,7 @@ Imports MediaBases
     ' Method:		IndexOf
     ' Description:	Return index of given DFReport
     ' Parameters:	value - DFReport to be searched for
-    ' Returns:		Index of DFReport, otherwise InvalidIndex const
+    ' Returns:		Index of DFReport, otherwise -1
     ' Modification history:
     '------------------------------------------------------------------------------
     Public Function IndexOf(ByVal value As DFReport) As Integer
