@@ -48,7 +48,7 @@ namespace DFImage {
         /// Setting an equal reference does nothing, so listeners hear only real replacements. After
         /// a change, listeners get the image event, then the graphics event, then the dirty notice.
         /// </summary>
-        public new DFImage this[int index] {
+        public DFImage this[int index] {
             get {
                 return (DFImage)List[index];
             }
