@@ -111,9 +111,7 @@ namespace DFImage {
             // The drawing surface is released at once, while the bitmap goes to the caller.
             bitmapGraphics.Dispose();
 
-            Bitmap[]  _bitmap = { bitmap };
-            
-            return _bitmap;
+            return new Bitmap[] { bitmap };
         }
 
         /// <summary>
