@@ -44,41 +44,33 @@ namespace DFImage {
         /// <summary>
         /// Stays without a picture until Image is set, so ToBitmaps cannot be used before then.
         /// </summary>
-        public DFImage() : base() {
-            mImage = null;
-        }
+        public DFImage() : base() { }
 
         /// <summary>
         /// Image is set through the property after base construction, so a non-null picture fires
         /// the change events, though no listener can be attached yet.
         /// </summary>
         public DFImage(string name, Image image) : base(name) {
-            mImage = null;
             Image = image;
         }
 
         public DFImage(Icon icon, Image image) : base(icon) {
-            mImage = null;
             Image = image;
         }
 
         public DFImage(string name, string category, Image image) : base(name, category) {
-            mImage = null;
             Image = image;
         }
 
         public DFImage(string name, Icon icon, Image image) : base(name, icon) {
-            mImage = null;
             Image = image;
         }
 
         public DFImage(string name, string category, Icon icon, Image image) : base(name, category, icon) {
-            mImage = null;
             Image = image;
         }
 
         private DFImage(string name, string category, Icon icon, CaseInsensitiveStringDictionary fields, bool inPresentation, Image image) : base(name, category, icon, fields, inPresentation) {
-            mImage = null;
             Image = image;
         }
 
