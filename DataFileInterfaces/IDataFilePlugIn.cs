@@ -137,7 +137,7 @@ namespace DataFileInterfaces {
 		/// </summary>
 		event ImageRemovedEventHandler ImageRemoved;
 		/// <summary>
-		/// Occurs when a report' [PresentationName] is changed
+		/// Occurs when a report's [PresentationName] is changed
 		/// </summary>
 		event ReportNameChangedEventHandler ReportNameChanged;
 		/// <summary>
@@ -161,15 +161,15 @@ namespace DataFileInterfaces {
 		/// </summary>
 		event ImageNameChangedEventHandler ImageNameChanged;
 		/// <summary>
-		/// Occurss when a diagram changes its in presentation flag
+		/// Occurs when a diagram changes its in presentation flag
 		/// </summary>
 		event DiagramInPresentationChangedEventHandler DiagramInPresentationChanged;
 		/// <summary>
-		/// Occurss when an image changes its in presentation flag
+		/// Occurs when an image changes its in presentation flag
 		/// </summary>
 		event ImageInPresentationChangedEventHandler ImageInPresentationChanged;
 		/// <summary>
-		/// Occurss when the FileID is changed
+		/// Occurs when the FileID is changed
 		/// </summary>
 		event FileIDChangedEventHandler FileIDChanged;
 		/// <summary>
