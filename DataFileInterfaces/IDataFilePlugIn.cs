@@ -186,11 +186,11 @@ namespace DataFileInterfaces {
 		/// </summary>
 		String FileID {get; set;}
 		/// <summary>
-		/// Returns any of the Diagramer's DFDiagramBases that are associated with this data file
+		/// Returns any of the Diagramer's diagram seeds that are associated with this data file
 		/// </summary>
 		TaldeTo.DFDiagramSeedList DiagramBases {get;}
 		/// <summary>
-		/// Returns any of the Tabler's DFReportBases that are associated with this data file
+		/// Returns any of the Tabler's report seeds that are associated with this data file
 		/// </summary>
 		TaldeTo.DFReportSeedList ReportBases {get;}
 		/// <summary>
