@@ -3,7 +3,7 @@ Namespace CodeLib.Strings
   ''' <summary>
   ''' Holds only shared helpers; the private constructor stops anyone creating an instance.
   ''' </summary>
-  Friend NotInheritable Class [Force]
+  Friend NotInheritable Class Force
 #Region "Construction"
     Private Sub New()
     End Sub

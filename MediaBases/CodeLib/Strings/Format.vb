@@ -14,7 +14,7 @@ Namespace CodeLib.Strings
       ' The check counts digits only, so "012.345.6789" is accepted and its separators are removed
       ' below.
       If Information.IsPhoneNumber(str) Then
-        str = [Force].ForceToDigitString(str)
+        str = Force.ForceToDigitString(str)
         ' Inserting at 6 before 3 keeps the first index valid. "0123456789" becomes "012345-6789",
         ' then "012) 345-6789", then "(012) 345-6789".
         Return ("(" & str.Insert(6, "-").Insert(3, ") "))
@@ -27,7 +27,7 @@ Namespace CodeLib.Strings
     ''' </summary>
     Friend Shared Function ZipCode(ByVal str As String) As String
       If Information.IsZipCode(str) Then
-        str = [Force].ForceToDigitString(str)
+        str = Force.ForceToDigitString(str)
         Select Case str.Length
           Case 5 : Return str
           ' IsZipCode allows only 5 or 9 digits, so this branch always has 9.
@@ -42,7 +42,7 @@ Namespace CodeLib.Strings
     ''' </summary>
     Friend Shared Function CreditCard(ByVal str As String) As String
       If Information.IsCreditCard(str) Then
-        str = [Force].ForceToDigitString(str)
+        str = Force.ForceToDigitString(str)
         Select Case str.Length
           Case 16 : Return str.Insert(12, "-").Insert(8, "-").Insert(4, "-")
           ' IsCreditCard allows only 16 or 19 digits, so this branch has 19. The last three go in
@@ -58,7 +58,7 @@ Namespace CodeLib.Strings
     ''' </summary>
     Friend Shared Function SocialSecurity(ByVal str As String) As String
       If Information.IsSocialSecurity(str) Then
-        str = [Force].ForceToDigitString(str)
+        str = Force.ForceToDigitString(str)
         ' Inserting at 5 before 3: "012345678" becomes "01234-5678", then "012-34-5678".
         Return str.Insert(5, "-").Insert(3, "-")
       Else : Throw New ArgumentOutOfRangeException(str, "String is not a valid social security number.")

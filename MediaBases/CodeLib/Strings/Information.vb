@@ -37,14 +37,14 @@ Namespace CodeLib.Strings
     Friend Shared Function IsPhoneNumber(ByVal str As String) As Boolean
       ' Only the digit count is checked. Letters and separators are ignored, so "a012-345-6789"
       ' passes.
-      Return ([Force].ForceToDigitString(str).Length = 10)
+      Return (Force.ForceToDigitString(str).Length = 10)
     End Function
 
     ''' <summary>
     ''' Determines if a given string is in a valid zipcode format.
     ''' </summary>
     Friend Shared Function IsZipCode(ByVal str As String) As Boolean
-      str = [Force].ForceToDigitString(str)
+      str = Force.ForceToDigitString(str)
       ' Format.ZipCode depends on these being the only two lengths.
       Return ((str.Length = 5) Or (str.Length = 9))
     End Function
@@ -53,7 +53,7 @@ Namespace CodeLib.Strings
     ''' Determines if a given string is in a valid credit card format.
     ''' </summary>
     Friend Shared Function IsCreditCard(ByVal str As String) As Boolean
-      str = [Force].ForceToDigitString(str)
+      str = Force.ForceToDigitString(str)
       ' Only the length is checked. Format.CreditCard handles exactly these two lengths.
       Return ((str.Length = 16) Or (str.Length = 19))
     End Function
@@ -62,7 +62,7 @@ Namespace CodeLib.Strings
     ''' Determines if a given string is in a valid social security number format.
     ''' </summary>
     Friend Shared Function IsSocialSecurity(ByVal str As String) As Boolean
-      Return ([Force].ForceToDigitString(str).Length = 9)
+      Return (Force.ForceToDigitString(str).Length = 9)
     End Function
 #End Region
   End Class
