@@ -2,22 +2,12 @@ Imports System.Drawing
 Imports MediaBases.CodeLib.Strings
 
 Imports MediaBases
-Imports MediaBases.SourceDirectoryDescriptors
 
 ''' <summary>
 ''' Typed list of DFReport entries. Each entry is subscribed to its FormNameChanged event while in
 ''' the list, and the list passes it on as ItemFormNameChanged with the entry's position.
 ''' </summary>
 <Serializable()> Public Class DFReportList : Inherits MediaListBase
-
-#Region " Class Members "
-
-#Region " Declarations "
-
-
-#End Region
-
-#End Region
 
 #Region " Properties "
 
@@ -35,7 +25,7 @@ Imports MediaBases.SourceDirectoryDescriptors
             ' Compares by reference. Assigning the instance already at this index changes nothing
             ' and raises no Dirtied notification. An equal but separate instance still replaces
             ' it.
-            If (Not (item(index) Is value)) Then
+            If Item(index) IsNot Value Then
                 List(index) = Value
                 RaiseDirtied()
             End If
@@ -138,7 +128,7 @@ Imports MediaBases.SourceDirectoryDescriptors
     ' Modification history:
     '------------------------------------------------------------------------------
     Public Function Contains(ByVal value As DFReport) As Boolean
-        Return list.Contains(value)
+        Return List.Contains(value)
     End Function
 
     '------------------------------------------------------------------------------
@@ -150,14 +140,14 @@ Imports MediaBases.SourceDirectoryDescriptors
     ' Modification history:
     '------------------------------------------------------------------------------
     Public Sub CopyTo(ByRef array As Array, ByVal index As Integer)
-        CType(list, ICollection).CopyTo(array, index)
+        List.CopyTo(array, index)
     End Sub
 
     '------------------------------------------------------------------------------
     ' Method:		IndexOf
     ' Description:	Return index of given DFReport
     ' Parameters:	value - DFReport to be searched for
-    ' Returns:		Index of DFReport, otherwise InvalidIndex const
+    ' Returns:		Index of DFReport, otherwise -1
     ' Modification history:
     '------------------------------------------------------------------------------
     Public Function IndexOf(ByVal value As DFReport) As Integer
