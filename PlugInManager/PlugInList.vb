@@ -205,15 +205,15 @@ Public Class PlugInList
 
 #Region "MainForm"
 #Region "SelectedMain"
-    Private Sub mActiveMain_FileStateChanged(ByVal sender As Object, ByVal e As FileStateChangedEventArgs) Handles mSelectedMain.FileStateChanged
+    Private Sub mSelectedMain_FileStateChanged(ByVal sender As Object, ByVal e As FileStateChangedEventArgs) Handles mSelectedMain.FileStateChanged
         ' Passes the plug-in's own sender on, as the IsDirtyChanged handler does. The other
         ' forwarders pass this list instead.
         RaiseEvent FileStateChanged(sender, e)
     End Sub
-    Private Sub mActiveMain_FileIDChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.FileIDChanged
+    Private Sub mSelectedMain_FileIDChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.FileIDChanged
         RaiseEvent FileIDChanged(Me, e)
     End Sub
-    Private Sub mActiveMain_IsDirtyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.IsDirtyChanged
+    Private Sub mSelectedMain_IsDirtyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.IsDirtyChanged
         RaiseEvent FileIsDirtyChanged(sender, e)
     End Sub
 
