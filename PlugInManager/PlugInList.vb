@@ -176,14 +176,14 @@ Public Class PlugInList
             If index > -1 AndAlso index < Count Then
                 mSelectedIndex = index
                 mSelectedAssembly = Assembly.LoadFrom(CType(List(index), String))
-                Dim productAttribute As AssemblyTitleAttribute = CType(mSelectedAssembly.GetCustomAttributes(GetType(AssemblyTitleAttribute), False)(0), AssemblyTitleAttribute)
-                splashScreen = CType(SelectedAssembly.CreateInstance(productAttribute.Title & ".SplashScreen"), Form)
+                Dim titleAttribute As AssemblyTitleAttribute = CType(mSelectedAssembly.GetCustomAttributes(GetType(AssemblyTitleAttribute), False)(0), AssemblyTitleAttribute)
+                splashScreen = CType(SelectedAssembly.CreateInstance(titleAttribute.Title & ".SplashScreen"), Form)
                 splashScreen.Show()
                 ' Refresh paints the splash screen at once, since no message loop runs while
                 ' Main is being constructed below.
                 splashScreen.Refresh()
                 ' Main must also implement IOpenFormatFilePersist for the cast that follows.
-                mSelectedMain = CType(SelectedAssembly.CreateInstance(productAttribute.Title & ".Main"), IDataFilePlugIn)
+                mSelectedMain = CType(SelectedAssembly.CreateInstance(titleAttribute.Title & ".Main"), IDataFilePlugIn)
             ElseIf index = -1 Then
                 mSelectedIndex = -1
                 mSelectedAssembly = Nothing
