@@ -30,8 +30,7 @@ Namespace CodeLib.IO
         End Function
 
         Friend Shared Function GetFileTitle(ByVal fileInfo As System.IO.FileInfo) As String
-            Dim fileTitle As String = fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
-            Return fileTitle
+            Return fileInfo.Name.Substring(0, fileInfo.Name.Length - fileInfo.Extension.Length)
         End Function
 
         Friend Shared Function GetFileFullTitle(ByVal fileName As String) As String
