@@ -80,10 +80,9 @@ Public Class PlugInList
 #Region "Initialise PlugInInfo"
     Private Sub InitPlugInInfo()
         Dim newPlugIn As Assembly
-        ' Untyped, so it starts as Nothing, which converts to 0 when passed as Integer. It
-        ' counts in step with List, so each menu item records its plug-in's position in the
+        ' It counts in step with List, so each menu item records its plug-in's position in the
         ' ini order.
-        Dim plugInIndex
+        Dim plugInIndex As Integer
         Dim plugInPath As String
         For Each plugInPath In List
             newPlugIn = Assembly.LoadFrom(plugInPath)
