@@ -181,7 +181,6 @@ Public Class PlugInList
                 ' Refresh paints the splash screen at once, since no message loop runs while
                 ' Main is being constructed below.
                 splashScreen.Refresh()
-                ' Main must also implement IOpenFormatFilePersist for the cast that follows.
                 mSelectedMain = CType(SelectedAssembly.CreateInstance(titleAttribute.Title & ".Main"), IDataFilePlugIn)
             ElseIf index = -1 Then
                 mSelectedIndex = -1
@@ -191,7 +190,7 @@ Public Class PlugInList
                 Throw New IndexOutOfRangeException("PlugIn index out of range.")
             End If
             ' Reports a change from NoFile to the new plug-in's initial file state.
-            fileStateChangedEventArgs = New FileStateChangedEventArgs(IOpenFormatFilePersist.FileStates.NoFile, CType(SelectedMain, IOpenFormatFilePersist).FileState)
+            fileStateChangedEventArgs = New FileStateChangedEventArgs(IOpenFormatFilePersist.FileStates.NoFile, SelectedMain.FileState)
             RaiseEvent ActivePlugInChanged(Me, New EventArgs)
             RaiseEvent FileStateChanged(Me, fileStateChangedEventArgs)
             ' The splash screen stays visible until both events have been handled. In the -1
