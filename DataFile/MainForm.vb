@@ -501,8 +501,8 @@ Public Class MainForm
         '
 
         Select Case e.KeyValue
-            ' 46 is the key value of the Delete key. Nothing happens when no item is selected.
-            Case 46 'Delete button
+            ' Nothing happens when no item is selected.
+            Case Keys.Delete
                 If lsvDiagrams.SelectedItems.Count > 0 Then
                     DeleteDiagram()
                 End If
@@ -561,7 +561,7 @@ Public Class MainForm
         '
 
         Select Case e.KeyValue
-            Case 46 'Delete button
+            Case Keys.Delete
                 If lsvImages.SelectedItems.Count > 0 Then
                     DeleteImage()
                 End If
@@ -613,7 +613,7 @@ Public Class MainForm
         '
 
         Select Case e.KeyValue
-            Case 46 'Delete button
+            Case Keys.Delete
                 If lsvReports.SelectedItems.Count > 0 Then
                     DeleteReport()
                 End If
