@@ -534,7 +534,7 @@ Public Class MainForm
         'Occurs when a diagram is added or removed from the presentation
         '
 
-        PlugIns.SelectedMain.Diagrams(e.Index).InPresentation = CType(e.NewValue, CheckState)
+        PlugIns.SelectedMain.Diagrams(e.Index).InPresentation = e.NewValue
 
     End Sub
 
@@ -585,7 +585,7 @@ Public Class MainForm
         'Occurs when a image is added or removed from the presentation
         '
 
-        PlugIns.SelectedMain.Images(e.Index).InPresentation = CType(e.NewValue, CheckState)
+        PlugIns.SelectedMain.Images(e.Index).InPresentation = e.NewValue
 
     End Sub
 
@@ -637,7 +637,7 @@ Public Class MainForm
         'Occurs when a report is added or removed from the presentation
         '
 
-        PlugIns.SelectedMain.Reports(e.Index).InPresentation = CType(e.NewValue, CheckState)
+        PlugIns.SelectedMain.Reports(e.Index).InPresentation = e.NewValue
 
     End Sub
 
