@@ -1069,9 +1069,9 @@ Public Class MainForm
             ' This depends on the child form's menu layout: in its first menu, item 3 is Print and
             ' item 2 is Print Preview. The Print buttons are enabled only while at least one MDI
             ' child is open, so ActiveMdiChild is expected to be set.
-            CType(ActiveMdiChild.Menu.MenuItems(0), MenuItem).MenuItems(3).PerformClick()
+            ActiveMdiChild.Menu.MenuItems(0).MenuItems(3).PerformClick()
         ElseIf e.Button Is tbbPrintPreview Then
-            CType(ActiveMdiChild.Menu.MenuItems(0), MenuItem).MenuItems(2).PerformClick()
+            ActiveMdiChild.Menu.MenuItems(0).MenuItems(2).PerformClick()
         ElseIf e.Button Is tbbNewDiagram Then
             mmiAddDiagram.PerformClick()
         ElseIf e.Button Is tbbNewImage Then
