@@ -1290,7 +1290,7 @@ Public Class MainForm
 
         'First display the dialog (can't pass in params to messagebox)
         result = MessageBox.Show( _
-         "Are you sure you want to delete this diagram?" & Chr(13) & Chr(10) & "Deleted items cannot be recovered.", "Delete Diagram", _
+         "Are you sure you want to delete this diagram?" & vbCrLf & "Deleted items cannot be recovered.", "Delete Diagram", _
          MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then
@@ -1309,7 +1309,7 @@ Public Class MainForm
 
         'First display the dialog (can't pass in params to messagebox)
         result = MessageBox.Show( _
-         "Are you sure you want to delete this image?" & Chr(13) & Chr(10) & "Deleted items cannot be recovered.", "Delete Image", _
+         "Are you sure you want to delete this image?" & vbCrLf & "Deleted items cannot be recovered.", "Delete Image", _
          MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then
@@ -1328,7 +1328,7 @@ Public Class MainForm
 
         'First display the dialog (can't pass in params to messagebox)
         result = MessageBox.Show( _
-         "Are you sure you want to delete this report?" & Chr(13) & Chr(10) & "Deleted items cannot be recovered.", "Delete Report", _
+         "Are you sure you want to delete this report?" & vbCrLf & "Deleted items cannot be recovered.", "Delete Report", _
          MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then
