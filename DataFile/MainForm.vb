@@ -1264,12 +1264,11 @@ Public Class MainForm
     ''' </summary>
     Private Sub ChangeFileIsDirty()
 
-        Dim cTrue As Boolean = True
         Dim isDirty As Boolean = PlugIns.SelectedMain.IsDirty
 
         If Not isDirty Then
             stpModified.Text = ""
-        ElseIf isDirty = cTrue Then
+        ElseIf isDirty Then
             stpModified.Text = "Modified"
         End If
 
