@@ -408,7 +408,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub NewReportDialog_SelectionOK(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub AddReportDialog_SelectionOK(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles AddReportDialog.SelectionOK
         '
         'Occurs when the ok button on the new report dialog is clicked
