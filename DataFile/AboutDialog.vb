@@ -1,7 +1,6 @@
 #Region " Imports Statements "
 
 Imports System.Reflection
-Imports DataFile.PlugInInfo
 
 #End Region
 
