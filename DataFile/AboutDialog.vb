@@ -13,9 +13,6 @@ Public Class AboutDialog
         ' Reads attributes from the assembly that defines this form's runtime type.
         Dim thisAssembly As Assembly = Assembly.GetAssembly(Me.GetType)
 
-        Dim companyAttribute As AssemblyCompanyAttribute = CType(thisAssembly.GetCustomAttributes _
-            (GetType(AssemblyCompanyAttribute), False)(0), AssemblyCompanyAttribute)
-
         Dim copyrightAttribute As AssemblyCopyrightAttribute = CType(thisAssembly.GetCustomAttributes _
             (GetType(AssemblyCopyrightAttribute), False)(0), AssemblyCopyrightAttribute)
 
