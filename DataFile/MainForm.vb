@@ -408,7 +408,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub NewReportDialog_SelectionOK(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub AddReportDialog_SelectionOK(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles AddReportDialog.SelectionOK
         '
         'Occurs when the ok button on the new report dialog is clicked
@@ -501,8 +501,8 @@ Public Class MainForm
         '
 
         Select Case e.KeyValue
-            ' 46 is the key value of the Delete key. Nothing happens when no item is selected.
-            Case 46 'Delete button
+            ' Nothing happens when no item is selected.
+            Case Keys.Delete
                 If lsvDiagrams.SelectedItems.Count > 0 Then
                     DeleteDiagram()
                 End If
@@ -534,7 +534,7 @@ Public Class MainForm
         'Occurs when a diagram is added or removed from the presentation
         '
 
-        PlugIns.SelectedMain.Diagrams(e.Index).InPresentation = CType(e.NewValue, CheckState)
+        PlugIns.SelectedMain.Diagrams(e.Index).InPresentation = e.NewValue
 
     End Sub
 
@@ -561,7 +561,7 @@ Public Class MainForm
         '
 
         Select Case e.KeyValue
-            Case 46 'Delete button
+            Case Keys.Delete
                 If lsvImages.SelectedItems.Count > 0 Then
                     DeleteImage()
                 End If
@@ -585,7 +585,7 @@ Public Class MainForm
         'Occurs when a image is added or removed from the presentation
         '
 
-        PlugIns.SelectedMain.Images(e.Index).InPresentation = CType(e.NewValue, CheckState)
+        PlugIns.SelectedMain.Images(e.Index).InPresentation = e.NewValue
 
     End Sub
 
@@ -613,7 +613,7 @@ Public Class MainForm
         '
 
         Select Case e.KeyValue
-            Case 46 'Delete button
+            Case Keys.Delete
                 If lsvReports.SelectedItems.Count > 0 Then
                     DeleteReport()
                 End If
@@ -637,7 +637,7 @@ Public Class MainForm
         'Occurs when a report is added or removed from the presentation
         '
 
-        PlugIns.SelectedMain.Reports(e.Index).InPresentation = CType(e.NewValue, CheckState)
+        PlugIns.SelectedMain.Reports(e.Index).InPresentation = e.NewValue
 
     End Sub
 
@@ -1069,9 +1069,9 @@ Public Class MainForm
             ' This depends on the child form's menu layout: in its first menu, item 3 is Print and
             ' item 2 is Print Preview. The Print buttons are enabled only while at least one MDI
             ' child is open, so ActiveMdiChild is expected to be set.
-            CType(ActiveMdiChild.Menu.MenuItems(0), MenuItem).MenuItems(3).PerformClick()
+            ActiveMdiChild.Menu.MenuItems(0).MenuItems(3).PerformClick()
         ElseIf e.Button Is tbbPrintPreview Then
-            CType(ActiveMdiChild.Menu.MenuItems(0), MenuItem).MenuItems(2).PerformClick()
+            ActiveMdiChild.Menu.MenuItems(0).MenuItems(2).PerformClick()
         ElseIf e.Button Is tbbNewDiagram Then
             mmiAddDiagram.PerformClick()
         ElseIf e.Button Is tbbNewImage Then
@@ -1264,12 +1264,11 @@ Public Class MainForm
     ''' </summary>
     Private Sub ChangeFileIsDirty()
 
-        Dim cTrue As Boolean = True
         Dim isDirty As Boolean = PlugIns.SelectedMain.IsDirty
 
         If Not isDirty Then
             stpModified.Text = ""
-        ElseIf isDirty = cTrue Then
+        ElseIf isDirty Then
             stpModified.Text = "Modified"
         End If
 
@@ -1290,7 +1289,7 @@ Public Class MainForm
 
         'First display the dialog (can't pass in params to messagebox)
         result = MessageBox.Show( _
-         "Are you sure you want to delete this diagram?" & Chr(13) & Chr(10) & "Deleted items cannot be recovered.", "Delete Diagram", _
+         "Are you sure you want to delete this diagram?" & vbCrLf & "Deleted items cannot be recovered.", "Delete Diagram", _
          MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then
@@ -1309,7 +1308,7 @@ Public Class MainForm
 
         'First display the dialog (can't pass in params to messagebox)
         result = MessageBox.Show( _
-         "Are you sure you want to delete this image?" & Chr(13) & Chr(10) & "Deleted items cannot be recovered.", "Delete Image", _
+         "Are you sure you want to delete this image?" & vbCrLf & "Deleted items cannot be recovered.", "Delete Image", _
          MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then
@@ -1328,7 +1327,7 @@ Public Class MainForm
 
         'First display the dialog (can't pass in params to messagebox)
         result = MessageBox.Show( _
-         "Are you sure you want to delete this report?" & Chr(13) & Chr(10) & "Deleted items cannot be recovered.", "Delete Report", _
+         "Are you sure you want to delete this report?" & vbCrLf & "Deleted items cannot be recovered.", "Delete Report", _
          MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then

@@ -80,10 +80,9 @@ Public Class PlugInList
 #Region "Initialise PlugInInfo"
     Private Sub InitPlugInInfo()
         Dim newPlugIn As Assembly
-        ' Untyped, so it starts as Nothing, which converts to 0 when passed as Integer. It
-        ' counts in step with List, so each menu item records its plug-in's position in the
+        ' It counts in step with List, so each menu item records its plug-in's position in the
         ' ini order.
-        Dim plugInIndex
+        Dim plugInIndex As Integer
         Dim plugInPath As String
         For Each plugInPath In List
             newPlugIn = Assembly.LoadFrom(plugInPath)
@@ -176,14 +175,13 @@ Public Class PlugInList
             If index > -1 AndAlso index < Count Then
                 mSelectedIndex = index
                 mSelectedAssembly = Assembly.LoadFrom(CType(List(index), String))
-                Dim productAttribute As AssemblyTitleAttribute = CType(mSelectedAssembly.GetCustomAttributes(GetType(AssemblyTitleAttribute), False)(0), AssemblyTitleAttribute)
-                splashScreen = CType(SelectedAssembly.CreateInstance(productAttribute.Title & ".SplashScreen"), Form)
+                Dim titleAttribute As AssemblyTitleAttribute = CType(mSelectedAssembly.GetCustomAttributes(GetType(AssemblyTitleAttribute), False)(0), AssemblyTitleAttribute)
+                splashScreen = CType(SelectedAssembly.CreateInstance(titleAttribute.Title & ".SplashScreen"), Form)
                 splashScreen.Show()
                 ' Refresh paints the splash screen at once, since no message loop runs while
                 ' Main is being constructed below.
                 splashScreen.Refresh()
-                ' Main must also implement IOpenFormatFilePersist for the cast that follows.
-                mSelectedMain = CType(SelectedAssembly.CreateInstance(productAttribute.Title & ".Main"), IDataFilePlugIn)
+                mSelectedMain = CType(SelectedAssembly.CreateInstance(titleAttribute.Title & ".Main"), IDataFilePlugIn)
             ElseIf index = -1 Then
                 mSelectedIndex = -1
                 mSelectedAssembly = Nothing
@@ -192,7 +190,7 @@ Public Class PlugInList
                 Throw New IndexOutOfRangeException("PlugIn index out of range.")
             End If
             ' Reports a change from NoFile to the new plug-in's initial file state.
-            fileStateChangedEventArgs = New FileStateChangedEventArgs(IOpenFormatFilePersist.FileStates.NoFile, CType(SelectedMain, IOpenFormatFilePersist).FileState)
+            fileStateChangedEventArgs = New FileStateChangedEventArgs(IOpenFormatFilePersist.FileStates.NoFile, SelectedMain.FileState)
             RaiseEvent ActivePlugInChanged(Me, New EventArgs)
             RaiseEvent FileStateChanged(Me, fileStateChangedEventArgs)
             ' The splash screen stays visible until both events have been handled. In the -1
@@ -205,15 +203,15 @@ Public Class PlugInList
 
 #Region "MainForm"
 #Region "SelectedMain"
-    Private Sub mActiveMain_FileStateChanged(ByVal sender As Object, ByVal e As FileStateChangedEventArgs) Handles mSelectedMain.FileStateChanged
+    Private Sub mSelectedMain_FileStateChanged(ByVal sender As Object, ByVal e As FileStateChangedEventArgs) Handles mSelectedMain.FileStateChanged
         ' Passes the plug-in's own sender on, as the IsDirtyChanged handler does. The other
         ' forwarders pass this list instead.
         RaiseEvent FileStateChanged(sender, e)
     End Sub
-    Private Sub mActiveMain_FileIDChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.FileIDChanged
+    Private Sub mSelectedMain_FileIDChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.FileIDChanged
         RaiseEvent FileIDChanged(Me, e)
     End Sub
-    Private Sub mActiveMain_IsDirtyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.IsDirtyChanged
+    Private Sub mSelectedMain_IsDirtyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mSelectedMain.IsDirtyChanged
         RaiseEvent FileIsDirtyChanged(sender, e)
     End Sub
 
