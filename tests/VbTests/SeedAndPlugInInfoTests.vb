@@ -1,7 +1,7 @@
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports TaldeTo
 
-Public Class BuildGapTests
+Public Class SeedAndPlugInInfoTests
     <Fact>
     Public Sub SeedListLoadsWithCategoriesInFirstSeenOrder()
         Dim saved As New DFReportSeedList
