@@ -67,13 +67,13 @@ Public Class PlugInList
         ' FileMode.Open throws if plugins.ini is missing. Each line is appended straight to
         ' the folder, so it should begin with a separator. A blank line yields the bare folder
         ' path.
-        Dim fileStreamtext As New FileStream(applicationDirectory & mPlugInsIniPath, FileMode.Open)
-        Dim streamReader As New StreamReader(fileStreamtext)
+        Dim fileStream As New FileStream(applicationDirectory & mPlugInsIniPath, FileMode.Open)
+        Dim streamReader As New StreamReader(fileStream)
         While streamReader.Peek <> -1
             List.Add(applicationDirectory & streamReader.ReadLine)
         End While
         streamReader.Close()
-        fileStreamtext.Close()
+        fileStream.Close()
     End Sub
 #End Region
 
