@@ -43,13 +43,13 @@ Namespace CodeLib.IO
         Friend Shared Function GetFileTitle(ByVal fileName As String) As String
 
             Dim start As Integer = fileName.LastIndexOfAny({"\"c, System.IO.Path.DirectorySeparatorChar}) + 1
-            Dim length As Integer = fileName.LastIndexOf(".")
-            If length < start Then length = fileName.Length
+            Dim titleEnd As Integer = fileName.LastIndexOf(".")
+            If titleEnd < start Then titleEnd = fileName.Length
 
-            ' Here length holds the last dot's index, so only the final extension goes:
+            ' The title ends at the last dot, so only the final extension goes:
             ' "C:\data\a.b.txt" has start 8 and dot 11, giving "a.b". A name with no dot
             ' comes back whole.
-            Return fileName.Substring(start, length - start)
+            Return fileName.Substring(start, titleEnd - start)
 
         End Function
 
