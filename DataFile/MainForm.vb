@@ -373,7 +373,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub tsbCloseToolBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub tsbCloseToolbox_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles tsbCloseToolbox.Click
         '
         'Closes file tool box
@@ -1219,7 +1219,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub PlugIns_ActivePluginChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub PlugIns_ActivePlugInChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles PlugIns.ActivePlugInChanged
         '
         'Occurs when a new plug-in is selected.
