@@ -53,13 +53,13 @@ Public Class MainForm
 
 #Region " PlugIn Manager Members "
 
-    'Used to load, manager and release plug-ins
+    'Used to load, manage and release plug-ins
     Friend WithEvents PlugIns As PlugInManager.PlugInList
 
     Private Sub PlugIns_SplashScreenClosed(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles PlugIns.SplashScreenClosed
 
-        'Occurs when the splash screen is closed. Refresh form.
+        'Occurs when the plug-in's splash screen is closed. Repaint this form's splash screen.
         mSplashScreen.Refresh()
 
     End Sub
