@@ -53,13 +53,13 @@ Public Class MainForm
 
 #Region " PlugIn Manager Members "
 
-    'Used to load, manager and release plug-ins
+    'Used to load, manage and release plug-ins
     Friend WithEvents PlugIns As PlugInManager.PlugInList
 
     Private Sub PlugIns_SplashScreenClosed(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles PlugIns.SplashScreenClosed
 
-        'Occurs when the splash screen is closed. Refresh form.
+        'Occurs when the plug-in's splash screen is closed. Repaint this form's splash screen.
         mSplashScreen.Refresh()
 
     End Sub
@@ -373,7 +373,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub tsbCloseToolBox_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub tsbCloseToolbox_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles tsbCloseToolbox.Click
         '
         'Closes file tool box
@@ -1219,7 +1219,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub PlugIns_ActivePluginChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub PlugIns_ActivePlugInChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles PlugIns.ActivePlugInChanged
         '
         'Occurs when a new plug-in is selected.
