@@ -35,6 +35,12 @@ Public Class DemoDialog
 
     End Sub
 
+    Private Sub lblGalraVan_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+
+        Process.Start(CStr(e.Link.LinkData))
+
+    End Sub
+
     Private Sub lnkGalraVan_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGalraVan.LinkClicked
 
         ' Opens LinkData through the shell's default handler for that address.
