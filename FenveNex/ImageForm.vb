@@ -181,7 +181,7 @@ Public Class ImageForm
         ToggleVisible(Me.tlbToolbox, Me.mmiToolbox)
     End Sub
 
-    Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
         ToggleVisible(Me.panNotes, Me.splNotes, Me.mmiNotes)
     End Sub
 
