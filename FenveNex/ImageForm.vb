@@ -70,7 +70,7 @@ Public Class ImageForm
             Me.picImage.Image = .Image
             Me.Text = "Image - " & .Name
             txtNotes.Text = .Fields("Notes")
-        End With 'dfImage
+        End With
 
         ' This stays True until the form's Closed handler resets it.
         mDFImage.IsOpen = True
@@ -105,7 +105,7 @@ Public Class ImageForm
         With Me.cmuImageForm
             .MergeMenu(Me.mnuEdit)
             .MergeMenu(Me.mnuView)
-        End With 'Me.cmuImageForm
+        End With
     End Sub
 
     Public ReadOnly Property DFImage() As DFImage.DFImage
