@@ -29,7 +29,7 @@ Public Class ImageForm
     Private WithEvents mDFImage As DFImage.DFImage
 
     Private Enum ImageFormImageState
-        [Normal]
+        Normal
         ZoomIn
         ZoomOut
         Pan
