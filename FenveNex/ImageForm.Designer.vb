@@ -32,7 +32,7 @@ Partial Class ImageForm
     Friend WithEvents mmiCopy As System.Windows.Forms.MenuItem
     Friend WithEvents mmiPaste As System.Windows.Forms.MenuItem
     Friend WithEvents mmiDelete As System.Windows.Forms.MenuItem
-    Friend WithEvents mnuViewSep2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mmiViewSep2 As System.Windows.Forms.MenuItem
     Friend WithEvents mmiZoom As System.Windows.Forms.MenuItem
     Friend WithEvents mmiZoomIn As System.Windows.Forms.MenuItem
     Friend WithEvents mmiZoomOut As System.Windows.Forms.MenuItem
@@ -73,7 +73,7 @@ Partial Class ImageForm
         Me.mmiViewSep1 = New System.Windows.Forms.MenuItem
         Me.mmiToolbox = New System.Windows.Forms.MenuItem
         Me.mmiNotes = New System.Windows.Forms.MenuItem
-        Me.mnuViewSep2 = New System.Windows.Forms.MenuItem
+        Me.mmiViewSep2 = New System.Windows.Forms.MenuItem
         Me.mmiZoom = New System.Windows.Forms.MenuItem
         Me.mmiZoomIn = New System.Windows.Forms.MenuItem
         Me.mmiZoomOut = New System.Windows.Forms.MenuItem
@@ -177,7 +177,7 @@ Partial Class ImageForm
         'mnuView
         '
         Me.mnuView.Index = 2
-        Me.mnuView.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mmiViewSep1, Me.mmiToolbox, Me.mmiNotes, Me.mnuViewSep2, Me.mmiZoom})
+        Me.mnuView.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mmiViewSep1, Me.mmiToolbox, Me.mmiNotes, Me.mmiViewSep2, Me.mmiZoom})
         Me.mnuView.MergeOrder = 20
         Me.mnuView.MergeType = System.Windows.Forms.MenuMerge.MergeItems
         Me.mnuView.Text = "&View"
@@ -204,11 +204,11 @@ Partial Class ImageForm
         Me.mmiNotes.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftN
         Me.mmiNotes.Text = "&Notes"
         '
-        'mnuViewSep2
+        'mmiViewSep2
         '
-        Me.mnuViewSep2.Index = 3
-        Me.mnuViewSep2.MergeOrder = 22
-        Me.mnuViewSep2.Text = "-"
+        Me.mmiViewSep2.Index = 3
+        Me.mmiViewSep2.MergeOrder = 22
+        Me.mmiViewSep2.Text = "-"
         '
         'mmiZoom
         '
