@@ -196,10 +196,10 @@ Public Class DiagramForm
 		mTraumaIcons.FromFile(strDirectory & mDropIconsPath)
 
 		Dim index As Integer
-		For Each btn As DataIcon.DataIcon In mTraumaIcons
+		For Each traumaIcon As DataIcon.DataIcon In mTraumaIcons
 			' Image index equals the position in mTraumaIcons. Button clicks (ImageIndex) and
 			' drags (IndexAtPoint) rely on this to find the icon again.
-			imlTraumas.Images.Add(New Drawing.Icon(btn.Icon, imlTraumas.ImageSize))
+			imlTraumas.Images.Add(New Drawing.Icon(traumaIcon.Icon, imlTraumas.ImageSize))
 			Dim tbb As New ToolBarButton
 			With tbb
 				.ImageIndex = index
