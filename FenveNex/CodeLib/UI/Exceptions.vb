@@ -39,10 +39,10 @@ Namespace CodeLib.UI
 
             ' Build display message
             displayMsg = String.Concat(
-                ex.GetType().ToString, vbCr & vbLf, vbCr & vbLf,
-                ex.Message, vbCr & vbLf, vbCr & vbLf,
-                "Source: ", ex.Source, vbCr & vbLf,
-                "Target Site: ", ex.TargetSite.MemberType.ToString(), "->", ex.TargetSite.Name, vbCr & vbLf,
+                ex.GetType().ToString, vbCrLf, vbCrLf,
+                ex.Message, vbCrLf, vbCrLf,
+                "Source: ", ex.Source, vbCrLf,
+                "Target Site: ", ex.TargetSite.MemberType.ToString(), "->", ex.TargetSite.Name, vbCrLf,
                 ex.ToString()
             )
 
