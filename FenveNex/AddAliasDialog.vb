@@ -1,7 +1,7 @@
 Public Class AddAliasDialog
 
     ''' <summary>
-    ''' InitializeComponent creates the components container and title that Dispose relies on.
+    ''' InitializeComponent creates the components container that Dispose relies on, and sets the title.
     ''' </summary>
     Public Sub New()
         InitializeComponent()
