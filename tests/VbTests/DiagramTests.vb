@@ -30,7 +30,7 @@ Public Class DiagramTests
         AddHandler d.LayerAdded, Sub(s, e) added.Add(e)
         AddHandler list.Dirtied, Sub(s, e) dirty += 1
         For i = 0 To 26 ' AddLayerAtPoint: a 24x24 mark centred on the drop point
-            d.Diagram.Layers.Add(CStr(""), "Trauma" & i, Mark(), New Point(88, 88))
+            d.Diagram.Layers.Add("", "Trauma" & i, Mark(), New Point(88, 88))
         Next
         Assert.Equal({"A", "Z", "AA"}, {Legend(added(0).Index), Legend(added(25).Index), Legend(added(26).Index)})
         Assert.Equal("Trauma26", added(26).Layer.Category)
@@ -41,8 +41,8 @@ Public Class DiagramTests
     <Fact>
     Public Sub MarkIsSelectedMovedResizedAndDeletedWithItsLayer()
         Dim list As New DFDiagram.DFDiagramList, d = AddDiagram(list), img = d.Diagram, dirty = 0
-        img.Layers.Add(CStr(""), "Cut", Mark(), New Point(10, 10))
-        img.Layers.Add(CStr(""), "Burn", Mark(), New Point(50, 50))
+        img.Layers.Add("", "Cut", Mark(), New Point(10, 10))
+        img.Layers.Add("", "Burn", Mark(), New Point(50, 50))
         Dim removed As New List(Of Integer), selections = 0
         AddHandler d.LayerRemoved, Sub(s, e) removed.Add(e.Index)
         AddHandler d.SelectedIndicesChanged, Sub(s, e) selections += 1
@@ -70,7 +70,7 @@ Public Class DiagramTests
     <Fact>
     Public Sub EditTraumaOkWritesFieldsIntoTheLayer()
         Dim list As New DFDiagram.DFDiagramList, d = AddDiagram(list), img = d.Diagram, dirty = 0
-        img.Layers.Add(CStr(""), "Cut", Mark(), Point.Empty)
+        img.Layers.Add("", "Cut", Mark(), Point.Empty)
         Dim changed As New List(Of Integer)
         AddHandler d.LayerFieldsChanged, Sub(s, e) changed.Add(e.Index)
         AddHandler list.Dirtied, Sub(s, e) dirty += 1
@@ -121,8 +121,8 @@ Public Class DiagramTests
     <Fact>
     Public Sub HitTestFindsTheTopmostLayerAndGlob()
         Dim img As New LayeredImage.LayeredImage(New Bitmap(10, 10))
-        img.Layers.Add(CStr(""), "Under", Mark(), New Point(0, 0))
-        img.Layers.Add(CStr(""), "Over", Mark(), New Point(10, 10))
+        img.Layers.Add("", "Under", Mark(), New Point(0, 0))
+        img.Layers.Add("", "Over", Mark(), New Point(10, 10))
         img.Layers(1).Globs.Add(Mark(), New Point(12, 12))
         Dim hits = {New Point(5, 5), New Point(11, 11), New Point(15, 15), New Point(24, 5), New Point(40, 40)} _
             .Select(Function(p) img.GetIndicesAtPoint(p)).Select(Function(i) i.LayerIndex & "," & i.GlobIndex)
@@ -133,7 +133,7 @@ Public Class DiagramTests
     Public Sub SelectionIsClearedOnlyWhenItsGlobOrLayerGoes()
         Dim img As New LayeredImage.LayeredImage(New Bitmap(10, 10))
         For i = 0 To 2
-            img.Layers.Add(CStr(""), "T", Mark(), Point.Empty)
+            img.Layers.Add("", "T", Mark(), Point.Empty)
         Next
         img.Layers(1).Globs.Add(Mark(), Point.Empty)
         img.SelectedIndices = New DoubleIndex(0, 0)
@@ -152,7 +152,7 @@ Public Class DiagramTests
     Public Sub SelectionFollowsItsGlobWhenAnEarlierGlobOrLayerGoes()
         Dim img As New LayeredImage.LayeredImage(New Bitmap(10, 10))
         For i = 0 To 2
-            img.Layers.Add(CStr(""), "T", Mark(), Point.Empty)
+            img.Layers.Add("", "T", Mark(), Point.Empty)
         Next
         img.Layers(2).Globs.Add(Mark(), Point.Empty)
         img.SelectedIndices = New DoubleIndex(2, 1)
@@ -184,7 +184,7 @@ Public Class DiagramTests
     <Fact>
     Public Sub LoadedPictureStartsWithNoSelectionAndSelects()
         Dim img As New LayeredImage.LayeredImage(New Bitmap(10, 10)), stream As New IO.MemoryStream, changes = 0
-        img.Layers.Add(CStr(""), "T", Mark(), Point.Empty)
+        img.Layers.Add("", "T", Mark(), Point.Empty)
         Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
         formatter.Serialize(stream, img)
         stream.Position = 0
@@ -199,8 +199,8 @@ Public Class DiagramTests
     <Fact>
     Public Sub DiagramRemovesALayerOnlyWithItsFirstGlob()
         Dim list As New DFDiagram.DFDiagramList, layers = AddDiagram(list).Diagram.Layers
-        layers.Add(CStr(""), "A", Mark(), Point.Empty)
-        layers.Add(CStr(""), "B", Mark(), Point.Empty)
+        layers.Add("", "A", Mark(), Point.Empty)
+        layers.Add("", "B", Mark(), Point.Empty)
         layers(0).Globs.Add(Mark(), Point.Empty)
         layers(0).Globs.RemoveAt(1)
         Assert.Equal(2, layers.Count)
@@ -230,7 +230,7 @@ Public Class DiagramTests
     <Fact>
     Public Sub SelectionBoxesRingTheSelectedGlobClockwiseFromNorthWest()
         Dim img As New LayeredImage.LayeredImage(New Bitmap(100, 100))
-        img.Layers.Add(CStr(""), "Cut", New Bitmap(31, 21), New Point(10, 20))
+        img.Layers.Add("", "Cut", New Bitmap(31, 21), New Point(10, 20))
         Using box As New LayeredImagePictureBox.LayeredImagePictureBox With {.Size = New Size(100, 100), .LayeredImage = img}
             Dim shot As New Bitmap(100, 100)
             Dim paint = Sub()
