@@ -29,7 +29,7 @@ Public Class ImageForm
     Private WithEvents mDFImage As DFImage.DFImage
 
     Private Enum ImageFormImageState
-        [Normal]
+        Normal
         ZoomIn
         ZoomOut
         Pan
@@ -70,7 +70,7 @@ Public Class ImageForm
             Me.picImage.Image = .Image
             Me.Text = "Image - " & .Name
             txtNotes.Text = .Fields("Notes")
-        End With 'dfImage
+        End With
 
         ' This stays True until the form's Closed handler resets it.
         mDFImage.IsOpen = True
@@ -105,7 +105,7 @@ Public Class ImageForm
         With Me.cmuImageForm
             .MergeMenu(Me.mnuEdit)
             .MergeMenu(Me.mnuView)
-        End With 'Me.cmuImageForm
+        End With
     End Sub
 
     Public ReadOnly Property DFImage() As DFImage.DFImage
@@ -181,7 +181,7 @@ Public Class ImageForm
         ToggleVisible(Me.tlbToolbox, Me.mmiToolbox)
     End Sub
 
-    Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
         ToggleVisible(Me.panNotes, Me.splNotes, Me.mmiNotes)
     End Sub
 
