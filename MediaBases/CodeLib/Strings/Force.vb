@@ -54,8 +54,8 @@ Namespace CodeLib.Strings
     ''' Forces a string to be a numeric floating point.
     ''' </summary>
     Friend Shared Function ForceNumeric(ByVal str As String) As String
-      Dim first As Boolean = True
-      Dim leading0 As Boolean = True
+      Dim firstDot As Boolean = True
+      Dim firstDash As Boolean = True
       Dim pos As Integer
       Dim current As Char
       Dim builder As New System.Text.StringBuilder(str.Length)
@@ -69,22 +69,22 @@ Namespace CodeLib.Strings
         ' If So, add it on.
         If Char.IsDigit(current) Then
           builder.Append(current)
-          leading0 = False
+          firstDash = False
 
           ' Is the character a decimal?
           ' If So, should be first.
-        ElseIf first AndAlso current = "." Then
+        ElseIf firstDot AndAlso current = "." Then
           builder.Append(".")
-          leading0 = False
-          first = False
+          firstDash = False
+          firstDot = False
 
           ' Is the character a negative sign?
           ' If so, add it on.
-        ElseIf leading0 Then
-          ' Clearing leading0 allows only one sign, so "--5" gives "-5".
+        ElseIf firstDash Then
+          ' Clearing firstDash allows only one sign, so "--5" gives "-5".
           If current = "-" OrElse current = "(" Then
             builder.Append("-")
-            leading0 = False
+            firstDash = False
           End If
         End If
       Next pos
