@@ -40,14 +40,14 @@ Namespace CodeLib.Strings
     ''' The copy gets its own table and none of the source's Dirtied subscribers.
     ''' </summary>
     Public Overloads Function Clone() As StringDictionary
-      Dim temp As New StringDictionary
+      Dim copy As New StringDictionary
       Dim current As DictionaryEntry
-      Dim [each] As IDictionaryEnumerator = GetEnumerator()
-      While [each].MoveNext
-        current = CType([each].Current, DictionaryEntry)
-        temp.Add(CStr(current.Key), CStr(current.Value))
+      Dim enumerator As IDictionaryEnumerator = GetEnumerator()
+      While enumerator.MoveNext
+        current = CType(enumerator.Current, DictionaryEntry)
+        copy.Add(CStr(current.Key), CStr(current.Value))
       End While
-      Return temp
+      Return copy
     End Function
     ''' <summary>
     ''' ICloneable.Clone goes through this overridable method, so a subclass can return its own
@@ -95,15 +95,15 @@ Namespace CodeLib.Strings
       MyBase.Remove(key.ToUpper())
     End Sub
     Public Overloads Function Clone() As CaseInsensitiveStringDictionary
-      Dim temp As New CaseInsensitiveStringDictionary
+      Dim copy As New CaseInsensitiveStringDictionary
       Dim current As DictionaryEntry
-      Dim [each] As IDictionaryEnumerator = GetEnumerator()
-      While [each].MoveNext
-        current = CType([each].Current, DictionaryEntry)
+      Dim enumerator As IDictionaryEnumerator = GetEnumerator()
+      While enumerator.MoveNext
+        current = CType(enumerator.Current, DictionaryEntry)
         ' Stored keys are already upper-cased.
-        temp.Add(CStr(current.Key), CStr(current.Value))
+        copy.Add(CStr(current.Key), CStr(current.Value))
       End While
-      Return temp
+      Return copy
     End Function
     Protected Overrides Function CloneForInterface() As Object
       Return Clone()
