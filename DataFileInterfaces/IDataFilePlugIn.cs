@@ -125,39 +125,39 @@ namespace DataFileInterfaces {
 
 		#region events
 		/// <summary>
-		/// Occurs when a diagram is moved from the [presentation] to the master list
+		/// Occurs when a diagram is removed from the data file's Diagrams
 		/// </summary>
 		event DiagramRemovedEventHandler DiagramRemoved;
 		/// <summary>
-		/// Occurs when a report is added to the [presentation]
+		/// Occurs when a report is added to the data file's Reports
 		/// </summary>
 		event ReportAddedEventHandler ReportAdded;
 		/// <summary>
-		/// Occurs when an image is moved from the [presentation] to the master list
+		/// Occurs when an image is removed from the data file's Images
 		/// </summary>
 		event ImageRemovedEventHandler ImageRemoved;
 		/// <summary>
-		/// Occurs when a report's [PresentationName] is changed
+		/// Occurs when a report's Name is changed
 		/// </summary>
 		event ReportNameChangedEventHandler ReportNameChanged;
 		/// <summary>
-		/// Occurs when a diagram is added to the [presentation]
+		/// Occurs when a diagram is added to the data file's Diagrams
 		/// </summary>
 		event DiagramAddedEventHandler DiagramAdded;
 		/// <summary>
-		/// Occurs when a diagram's [PresentationName] is changed
+		/// Occurs when a diagram's Name is changed
 		/// </summary>
 		event DiagramNameChangedEventHandler DiagramNameChanged;
 		/// <summary>
-		/// Occurs when a report is moved from the [presentation] to the master list
+		/// Occurs when a report is removed from the data file's Reports
 		/// </summary>
 		event ReportRemovedEventHandler ReportRemoved;
 		/// <summary>
-		/// Occurs when an image is added to the [presentation]
+		/// Occurs when an image is added to the data file's Images
 		/// </summary>
 		event ImageAddedEventHandler ImageAdded;
 		/// <summary>
-		/// Occurs when an image's [PresentationName] is changed
+		/// Occurs when an image's Name is changed
 		/// </summary>
 		event ImageNameChangedEventHandler ImageNameChanged;
 		/// <summary>
