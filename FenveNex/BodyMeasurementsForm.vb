@@ -204,7 +204,7 @@ Public Class BodyMeasurementsForm
 
     End Sub
 
-    Private Sub mnuNotes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
 
         CodeLib.UI.MultiControls.ToggleVisible(panNotes, splNotes, mmiNotes)
 

@@ -212,7 +212,7 @@ Partial Public Class IdentificationForm
 
 #Region "Show Menu Event Handlers"
 
-    Private Sub mnuNotes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mmiNotes.Click
         MultiControls.ToggleVisible(Me.panNotes, Me.splNotes, Me.mmiNotes)
     End Sub
 

@@ -243,7 +243,7 @@ Public Class InternalExamForm
     ' Arguments:
     '   sender - The event source.
     '   e - The event arguments.
-    Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
         ' Delegate to the utility method to handle the rest.
         MultiControls.ToggleVisible(panNotes, splNotes, mmiNotes)
     End Sub

@@ -145,7 +145,7 @@ Public Class ToxicologyAndVitreousForm
         CType(Me.ActiveControl, TextBox).SelectedText = ""
     End Sub
 
-    Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
         ' No visibility flag is passed here, unlike the close button and InitData, which force a
         ' state.
         CodeLib.UI.MultiControls.ToggleVisible(Me.panNotes, Me.splNotes, Me.mmiNotes)
