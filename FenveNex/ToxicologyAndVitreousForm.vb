@@ -28,14 +28,14 @@ Public Class ToxicologyAndVitreousForm
 
 #End Region
 
-    Public Sub New(ByVal dfReport As DFReport.DFReport)
+    Public Sub New(ByVal report As DFReport.DFReport)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        mDFReport = dfReport
+        mDFReport = report
         ' Cleared again in the Closed handler. Both steps must stay paired, or the report stays
         ' flagged open after the window closes.
         Me.DFReport.IsOpen = True
