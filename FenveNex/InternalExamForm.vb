@@ -283,7 +283,7 @@ Public Class InternalExamForm
         ' Paste needs text on the clipboard, not a selection.
         mmiPaste.Enabled = Not Me.ActiveControl Is Nothing AndAlso Me.ActiveControl.GetType().Equals(GetType(TextBox)) AndAlso Clipboard.ContainsText()
     End Sub
-#End Region ' State Machine Functions
+#End Region
 
 #Region " Property Sets "
     Private Sub txtNotes_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNotes.TextChanged
@@ -291,6 +291,6 @@ Public Class InternalExamForm
         ' the previous value.
         Me.DFReport.Fields.Item("Notes") = txtNotes.Text
     End Sub
-#End Region ' Property Sets
+#End Region
 
 End Class
