@@ -124,7 +124,7 @@ Partial Class IdentificationForm
     Friend WithEvents dtpPhysicalFeaturesDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents txtPhysicalFeaturesDeformitiesAbnormalities As System.Windows.Forms.TextBox
     Friend WithEvents txtPhysicalFeaturesEyeColor As System.Windows.Forms.TextBox
-    Friend WithEvents txtPhysicalFeaturesHairColorLength As System.Windows.Forms.TextBox
+    Friend WithEvents txtPhysicalFeaturesHairStyleLength As System.Windows.Forms.TextBox
     Friend WithEvents txtPhysicalFeaturesFacialHair As System.Windows.Forms.TextBox
     Friend WithEvents txtPhysicalFeaturesHairColorTexture As System.Windows.Forms.TextBox
     Friend WithEvents txtPhysicalFeaturesTattosPiercings As System.Windows.Forms.TextBox
@@ -258,7 +258,7 @@ Partial Class IdentificationForm
         Me.Label22 = New System.Windows.Forms.Label
         Me.txtPhysicalFeaturesDeformitiesAbnormalities = New System.Windows.Forms.TextBox
         Me.txtPhysicalFeaturesEyeColor = New System.Windows.Forms.TextBox
-        Me.txtPhysicalFeaturesHairColorLength = New System.Windows.Forms.TextBox
+        Me.txtPhysicalFeaturesHairStyleLength = New System.Windows.Forms.TextBox
         Me.txtPhysicalFeaturesFacialHair = New System.Windows.Forms.TextBox
         Me.txtPhysicalFeaturesHairColorTexture = New System.Windows.Forms.TextBox
         Me.txtPhysicalFeaturesWeight = New System.Windows.Forms.TextBox
@@ -634,7 +634,7 @@ Partial Class IdentificationForm
         Me.tabPhysicalFeatures.Controls.Add(Me.Label22)
         Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesDeformitiesAbnormalities)
         Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesEyeColor)
-        Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesHairColorLength)
+        Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesHairStyleLength)
         Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesFacialHair)
         Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesHairColorTexture)
         Me.tabPhysicalFeatures.Controls.Add(Me.txtPhysicalFeaturesWeight)
@@ -829,13 +829,13 @@ Partial Class IdentificationForm
         Me.txtPhysicalFeaturesEyeColor.TabIndex = 7
         Me.txtPhysicalFeaturesEyeColor.Text = ""
         '
-        'txtPhysicalFeaturesHairColorLength
+        'txtPhysicalFeaturesHairStyleLength
         '
-        Me.txtPhysicalFeaturesHairColorLength.Location = New System.Drawing.Point(104, 144)
-        Me.txtPhysicalFeaturesHairColorLength.Name = "txtPhysicalFeaturesHairColorLength"
-        Me.txtPhysicalFeaturesHairColorLength.Size = New System.Drawing.Size(152, 20)
-        Me.txtPhysicalFeaturesHairColorLength.TabIndex = 9
-        Me.txtPhysicalFeaturesHairColorLength.Text = ""
+        Me.txtPhysicalFeaturesHairStyleLength.Location = New System.Drawing.Point(104, 144)
+        Me.txtPhysicalFeaturesHairStyleLength.Name = "txtPhysicalFeaturesHairStyleLength"
+        Me.txtPhysicalFeaturesHairStyleLength.Size = New System.Drawing.Size(152, 20)
+        Me.txtPhysicalFeaturesHairStyleLength.TabIndex = 9
+        Me.txtPhysicalFeaturesHairStyleLength.Text = ""
         '
         'txtPhysicalFeaturesFacialHair
         '
