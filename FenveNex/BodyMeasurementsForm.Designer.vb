@@ -20,8 +20,8 @@ Partial Class BodyMeasurementsForm
     Friend WithEvents lblFingertipsToElbowLetters As System.Windows.Forms.Label
     Friend WithEvents lblFingertipsToArmpitCenterLetters As System.Windows.Forms.Label
     Friend WithEvents lblNavelToClavicleLetters As System.Windows.Forms.Label
-    Friend WithEvents lblUpperBodyWidth As System.Windows.Forms.Label
-    Friend WithEvents lblLowerBodyWidth As System.Windows.Forms.Label
+    Friend WithEvents lblUpperBodyWidthLetters As System.Windows.Forms.Label
+    Friend WithEvents lblLowerBodyWidthLetters As System.Windows.Forms.Label
     Friend WithEvents lblHeelToKneeDescription As System.Windows.Forms.Label
     Friend WithEvents lblHeelToCrotchDescription As System.Windows.Forms.Label
     Friend WithEvents lblHeelToNavelDescription As System.Windows.Forms.Label
@@ -88,8 +88,8 @@ Partial Class BodyMeasurementsForm
         Me.lblFingertipsToElbowLetters = New System.Windows.Forms.Label
         Me.lblFingertipsToArmpitCenterLetters = New System.Windows.Forms.Label
         Me.lblNavelToClavicleLetters = New System.Windows.Forms.Label
-        Me.lblUpperBodyWidth = New System.Windows.Forms.Label
-        Me.lblLowerBodyWidth = New System.Windows.Forms.Label
+        Me.lblUpperBodyWidthLetters = New System.Windows.Forms.Label
+        Me.lblLowerBodyWidthLetters = New System.Windows.Forms.Label
         Me.lblHeelToKneeDescription = New System.Windows.Forms.Label
         Me.lblHeelToCrotchDescription = New System.Windows.Forms.Label
         Me.lblHeelToNavelDescription = New System.Windows.Forms.Label
@@ -206,21 +206,21 @@ Partial Class BodyMeasurementsForm
         Me.lblNavelToClavicleLetters.TabIndex = 7
         Me.lblNavelToClavicleLetters.Text = "D-E"
         '
-        'lblUpperBodyWidth
+        'lblUpperBodyWidthLetters
         '
-        Me.lblUpperBodyWidth.Location = New System.Drawing.Point(8, 272)
-        Me.lblUpperBodyWidth.Name = "lblUpperBodyWidth"
-        Me.lblUpperBodyWidth.Size = New System.Drawing.Size(40, 24)
-        Me.lblUpperBodyWidth.TabIndex = 8
-        Me.lblUpperBodyWidth.Text = "J-K"
+        Me.lblUpperBodyWidthLetters.Location = New System.Drawing.Point(8, 272)
+        Me.lblUpperBodyWidthLetters.Name = "lblUpperBodyWidthLetters"
+        Me.lblUpperBodyWidthLetters.Size = New System.Drawing.Size(40, 24)
+        Me.lblUpperBodyWidthLetters.TabIndex = 8
+        Me.lblUpperBodyWidthLetters.Text = "J-K"
         '
-        'lblLowerBodyWidth
+        'lblLowerBodyWidthLetters
         '
-        Me.lblLowerBodyWidth.Location = New System.Drawing.Point(8, 296)
-        Me.lblLowerBodyWidth.Name = "lblLowerBodyWidth"
-        Me.lblLowerBodyWidth.Size = New System.Drawing.Size(40, 24)
-        Me.lblLowerBodyWidth.TabIndex = 9
-        Me.lblLowerBodyWidth.Text = "L-M"
+        Me.lblLowerBodyWidthLetters.Location = New System.Drawing.Point(8, 296)
+        Me.lblLowerBodyWidthLetters.Name = "lblLowerBodyWidthLetters"
+        Me.lblLowerBodyWidthLetters.Size = New System.Drawing.Size(40, 24)
+        Me.lblLowerBodyWidthLetters.TabIndex = 9
+        Me.lblLowerBodyWidthLetters.Text = "L-M"
         '
         'lblHeelToKneeDescription
         '
@@ -637,8 +637,8 @@ Partial Class BodyMeasurementsForm
         Me.Controls.Add(Me.lblHeelToNavelDescription)
         Me.Controls.Add(Me.lblHeelToCrotchDescription)
         Me.Controls.Add(Me.lblHeelToKneeDescription)
-        Me.Controls.Add(Me.lblLowerBodyWidth)
-        Me.Controls.Add(Me.lblUpperBodyWidth)
+        Me.Controls.Add(Me.lblLowerBodyWidthLetters)
+        Me.Controls.Add(Me.lblUpperBodyWidthLetters)
         Me.Controls.Add(Me.lblNavelToClavicleLetters)
         Me.Controls.Add(Me.lblFingertipsToArmpitCenterLetters)
         Me.Controls.Add(Me.lblFingertipsToElbowLetters)
