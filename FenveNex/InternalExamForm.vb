@@ -7,8 +7,8 @@ Imports FenveNex.CodeLib.UI
 Public Class InternalExamForm
 
     ''' <summary>
-    ''' Assigned only in the constructor. Because the field is WithEvents, assigning it hooks the
-    ''' NameChanged, Activating and Deleting handlers below to this report.
+    ''' Assigned in the constructor and cleared in the Closed handler. Because the field is
+    ''' WithEvents, assigning it hooks the NameChanged, Activating and Deleting handlers to the report.
     ''' </summary>
     Private WithEvents mDFReport As DFReport.DFReport
 
