@@ -7,8 +7,8 @@ Imports FenveNex.CodeLib.UI
 Public Class InternalExamForm
 
     ''' <summary>
-    ''' Assigned only in the constructor. Because the field is WithEvents, assigning it hooks the
-    ''' NameChanged, Activating and Deleting handlers below to this report.
+    ''' Assigned in the constructor and cleared in the Closed handler. Because the field is
+    ''' WithEvents, assigning it hooks the NameChanged, Activating and Deleting handlers to the report.
     ''' </summary>
     Private WithEvents mDFReport As DFReport.DFReport
 
@@ -243,7 +243,7 @@ Public Class InternalExamForm
     ' Arguments:
     '   sender - The event source.
     '   e - The event arguments.
-    Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
         ' Delegate to the utility method to handle the rest.
         MultiControls.ToggleVisible(panNotes, splNotes, mmiNotes)
     End Sub
@@ -283,7 +283,7 @@ Public Class InternalExamForm
         ' Paste needs text on the clipboard, not a selection.
         mmiPaste.Enabled = Not Me.ActiveControl Is Nothing AndAlso Me.ActiveControl.GetType().Equals(GetType(TextBox)) AndAlso Clipboard.ContainsText()
     End Sub
-#End Region ' State Machine Functions
+#End Region
 
 #Region " Property Sets "
     Private Sub txtNotes_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNotes.TextChanged
@@ -291,6 +291,6 @@ Public Class InternalExamForm
         ' the previous value.
         Me.DFReport.Fields.Item("Notes") = txtNotes.Text
     End Sub
-#End Region ' Property Sets
+#End Region
 
 End Class

@@ -28,14 +28,14 @@ Public Class ToxicologyAndVitreousForm
 
 #End Region
 
-    Public Sub New(ByVal dfReport As DFReport.DFReport)
+    Public Sub New(ByVal report As DFReport.DFReport)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        mDFReport = dfReport
+        mDFReport = report
         ' Cleared again in the Closed handler. Both steps must stay paired, or the report stays
         ' flagged open after the window closes.
         Me.DFReport.IsOpen = True
@@ -145,7 +145,7 @@ Public Class ToxicologyAndVitreousForm
         CType(Me.ActiveControl, TextBox).SelectedText = ""
     End Sub
 
-    Private Sub mnuNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
+    Private Sub mmiNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmiNotes.Click
         ' No visibility flag is passed here, unlike the close button and InitData, which force a
         ' state.
         CodeLib.UI.MultiControls.ToggleVisible(Me.panNotes, Me.splNotes, Me.mmiNotes)
