@@ -47,15 +47,15 @@ namespace Toolbars
         {
             // Counts the buttons already passed, so it equals the button's index in Buttons when a
             // hit is found.
-            int ButtonID = 0;
-            foreach (ToolBarButton Button in Buttons) {
-                Rectangle rect = Button.Rectangle;
-                // The point must be in the same coordinates as Button.Rectangle. The first button
+            int index = 0;
+            foreach (ToolBarButton button in Buttons) {
+                Rectangle rect = button.Rectangle;
+                // The point must be in the same coordinates as button.Rectangle. The first button
                 // containing it wins.
                 if (rect.Contains(point)) {
-                    return ButtonID;
+                    return index;
                 } else {
-                    ButtonID += 1;
+                    index += 1;
                 }
             }
             // Returns -1 when no button contains the point, which includes an empty toolbar.
