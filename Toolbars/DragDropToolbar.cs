@@ -71,8 +71,7 @@ namespace Toolbars
         {
             // Wraps the coordinates so both overloads share one lookup. For example, (10, 5) tests
             // Point(10, 5).
-            System.Drawing.Point point = new System.Drawing.Point(x, y);
-            return IndexAtPoint(point);
+            return IndexAtPoint(new System.Drawing.Point(x, y));
         }
 
         #endregion //IndexAtPoint
