@@ -62,7 +62,7 @@ namespace Toolbars
             return -1;
         }
 
-        #endregion //IndexAtPoint
+        #endregion
 
         #region IndexAtPoint
 
@@ -74,7 +74,7 @@ namespace Toolbars
             return IndexAtPoint(new System.Drawing.Point(x, y));
         }
 
-        #endregion //IndexAtPoint
+        #endregion
 
     }
 }
