@@ -182,9 +182,9 @@ namespace Toolbars
 
         private void HandleToolBarButtonEnabledChanged(object sender, EventArgs e)
         {
-            Control myItem = (Control)sender;
+            Control control = (Control)sender;
 
-            if (myItem.Enabled != true) {
+            if (!control.Enabled) {
             }
         }
     }
