@@ -19,7 +19,7 @@ namespace Toolbars
             InitializeComponent();
         }
 
-        //UserControl overrides dispose to clean up the component list.
+        //DragDropToolbar overrides dispose to clean up the component list.
         protected override void Dispose(bool disposing)
         {
             if (disposing && components != null) {

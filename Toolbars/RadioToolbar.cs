@@ -21,7 +21,7 @@ namespace Toolbars
             remove { ButtonClickEvent = (ButtonClickEventHandler)System.Delegate.Remove(ButtonClickEvent, value); }
         }
 
-        //UserControl overrides dispose to clean up the component list.
+        //RadioToolbar overrides dispose to clean up the component list.
         protected override void Dispose(bool disposing)
         {
             if (disposing && components != null) {
@@ -120,7 +120,7 @@ namespace Toolbars
 
         #endregion
 
-        #region .: Overriden Protected Methods :.
+        #region .: Overridden Protected Methods :.
 
         protected override void OnButtonClick(ToolBarButtonClickEventArgs e)
         {
@@ -148,11 +148,11 @@ namespace Toolbars
         {
             base.OnControlAdded(e);
 
-            // add an event to know if the div changes its state
+            // add an event to know if the control changes its state
             e.Control.EnabledChanged += HandleToolBarButtonEnabledChanged;
 
-            // given that new divs are created disabled 
-            // we need to set the default div
+            // while the toolbar has no default
+            // we need to set the default button
             if (DefaultIndex == -1) {
                 // The first addition sets the default to 0. The setter only accepts it if Buttons
                 // already holds that button.
