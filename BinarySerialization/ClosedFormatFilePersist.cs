@@ -14,7 +14,7 @@ namespace BinarySerialization
     private bool mIsNew = true;
     #endregion
 
-    #region " Public Fields "
+    #region " Public Properties "
     public string FileName
     {
       get { return mFileName; }

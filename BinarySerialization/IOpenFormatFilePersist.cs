@@ -40,7 +40,7 @@ namespace BinarySerialization
     event FileStateChangedEventHandler FileStateChanged;
     #endregion
 
-    #region " Open File State "
+    #region " Dirty State "
     public delegate void IsDirtyChangedEventHandler(object sender, System.EventArgs e);
     event IsDirtyChangedEventHandler IsDirtyChanged;
     #endregion

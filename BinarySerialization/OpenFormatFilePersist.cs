@@ -15,7 +15,7 @@ namespace BinarySerialization
     private bool mIsDirty = false;
     #endregion
 
-    #region " Public Fields "
+    #region " Public Properties "
     public System.IO.FileInfo FileInfo
     {
       get { return mFileInfo; }
