@@ -21,13 +21,13 @@ namespace BinarySerialization
     {
       System.IO.MemoryStream ms = new System.IO.MemoryStream();
       BinaryFormatter f = new BinaryFormatter();
-      object obj2;
+      object copy;
 
       f.Serialize(ms, obj);
       ms.Seek(0L, System.IO.SeekOrigin.Begin);
-      obj2 = f.Deserialize(ms);
+      copy = f.Deserialize(ms);
       ms.Close();
-      return obj2;
+      return copy;
     }
   }
 }
