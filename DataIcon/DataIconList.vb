@@ -100,14 +100,14 @@ Partial Public Class DataIconList
     End Sub
 
     Public Shadows Function Clone() As DataIconList
-        Dim tl As New DataIconList()
+        Dim copy As New DataIconList()
         Dim icon As DataIcon
 
         For Each icon In Me
-            tl.Add(icon.Clone())
+            copy.Add(icon.Clone())
         Next icon
 
-        Clone = tl
+        Clone = copy
     End Function
     Private Function ICloneable_Clone() As Object Implements ICloneable.Clone
         ICloneable_Clone = Clone()
