@@ -68,15 +68,15 @@ Partial Public Class DataIconList
 
     ' Add (overloaded)
     Public Overloads Function Add(ByVal value As DataIcon) As Integer
-        Return (List.Add(value))
+        Return List.Add(value)
     End Function
     Public Overloads Function Add(ByVal name As String, ByVal category As String, ByVal icon As Icon, ByVal hotIcon As Icon, ByVal cursor As Cursor, ByVal hotCursor As Cursor) As Integer
-        Return (Add(New DataIcon(name, category, icon, hotIcon, cursor, hotCursor)))
+        Return Add(New DataIcon(name, category, icon, hotIcon, cursor, hotCursor))
     End Function
 
     ' Contains
     Public Function Contains(ByVal value As DataIcon) As Boolean
-        Return (List.Contains(value))
+        Return List.Contains(value)
     End Function
 
     ' CopyTo
