@@ -68,15 +68,15 @@ Partial Public Class DataIconList
 
     ' Add (overloaded)
     Public Overloads Function Add(ByVal value As DataIcon) As Integer
-        Return (List.Add(value))
+        Return List.Add(value)
     End Function
     Public Overloads Function Add(ByVal name As String, ByVal category As String, ByVal icon As Icon, ByVal hotIcon As Icon, ByVal cursor As Cursor, ByVal hotCursor As Cursor) As Integer
-        Return (Add(New DataIcon(name, category, icon, hotIcon, cursor, hotCursor)))
+        Return Add(New DataIcon(name, category, icon, hotIcon, cursor, hotCursor))
     End Function
 
     ' Contains
     Public Function Contains(ByVal value As DataIcon) As Boolean
-        Return (List.Contains(value))
+        Return List.Contains(value)
     End Function
 
     ' CopyTo
@@ -100,14 +100,14 @@ Partial Public Class DataIconList
     End Sub
 
     Public Shadows Function Clone() As DataIconList
-        Dim tl As New DataIconList()
+        Dim copy As New DataIconList()
         Dim icon As DataIcon
 
         For Each icon In Me
-            tl.Add(icon.Clone())
+            copy.Add(icon.Clone())
         Next icon
 
-        Clone = tl
+        Clone = copy
     End Function
     Private Function ICloneable_Clone() As Object Implements ICloneable.Clone
         ICloneable_Clone = Clone()

@@ -19,7 +19,7 @@ namespace Toolbars
             InitializeComponent();
         }
 
-        //UserControl overrides dispose to clean up the component list.
+        //DragDropToolbar overrides dispose to clean up the component list.
         protected override void Dispose(bool disposing)
         {
             if (disposing && components != null) {
@@ -47,22 +47,22 @@ namespace Toolbars
         {
             // Counts the buttons already passed, so it equals the button's index in Buttons when a
             // hit is found.
-            int ButtonID = 0;
-            foreach (ToolBarButton Button in Buttons) {
-                Rectangle rect = Button.Rectangle;
-                // The point must be in the same coordinates as Button.Rectangle. The first button
+            int index = 0;
+            foreach (ToolBarButton button in Buttons) {
+                Rectangle rect = button.Rectangle;
+                // The point must be in the same coordinates as button.Rectangle. The first button
                 // containing it wins.
                 if (rect.Contains(point)) {
-                    return ButtonID;
+                    return index;
                 } else {
-                    ButtonID += 1;
+                    index += 1;
                 }
             }
             // Returns -1 when no button contains the point, which includes an empty toolbar.
             return -1;
         }
 
-        #endregion //IndexAtPoint
+        #endregion
 
         #region IndexAtPoint
 
@@ -71,11 +71,10 @@ namespace Toolbars
         {
             // Wraps the coordinates so both overloads share one lookup. For example, (10, 5) tests
             // Point(10, 5).
-            System.Drawing.Point point = new System.Drawing.Point(x, y);
-            return IndexAtPoint(point);
+            return IndexAtPoint(new System.Drawing.Point(x, y));
         }
 
-        #endregion //IndexAtPoint
+        #endregion
 
     }
 }
